@@ -507,7 +507,7 @@ Public Class DataFilterForm
                                         cWhere = cWhere & " >= DateValue(" & Format(lcFromDate.Value, "s") & ") AND " & TmpField & " <= DateValue(" & Format(lcToDate.Value, "s") & ")"
                                         CurrReportFomatedSelection = CurrReportFomatedSelection & " >= " & Replace(Format(lcFromDate.Value, "d"), "/", "") & " AND " & TmpField & " <= " & Replace(Format(lcToDate.Value, "d"), "/", "")
                                     Case SQLType.SQLERV6
-                                        cWhere = cWhere & " >= " & Format(lcFromDate.Value, "yyyy0Md") & " AND " & TmpField & " <= " & Format(lcToDate.Value, "yyyy0Md")
+                                        cWhere = cWhere & " >= " & Format(lcFromDate.Value, "yyyyMMdd") & " AND " & TmpField & " <= " & Format(lcToDate.Value, "yyyyMMdd")
                                         CurrReportFomatedSelection = CurrReportFomatedSelection & " >= " & Replace(Format(lcFromDate.Value, "d"), "/", "") & " AND " & TmpField & " <= " & Replace(Format(lcToDate.Value, "d"), "/", "")
                                 End Select
                             Else 'A single Date has been entered
@@ -517,7 +517,7 @@ Public Class DataFilterForm
                                         cWhere = cWhere & " >= DateValue(" & Format(lcFromDate.Value, "s") & ")"
                                         CurrReportFomatedSelection = CurrReportFomatedSelection & " >= " & lcFromDate.Value
                                     Case SQLType.SQLERV6
-                                        cWhere = cWhere & " >= " & Format(lcFromDate.Value, "yyyy0Md")
+                                        cWhere = cWhere & " >= " & Format(lcFromDate.Value, "yyyyMMdd")
                                         CurrReportFomatedSelection = CurrReportFomatedSelection & " >= " & lcFromDate.Value
                                 End Select
                             End If

@@ -1,5 +1,5 @@
 Imports Microsoft.Win32
-Imports Odbc = Microsoft.Data.Odbc
+Imports Odbc = System.Data.Odbc
 Imports CATSERVERDLL2Lib
 
 Module Globals
@@ -45,15 +45,15 @@ Module Globals
     Private Const SQL_HANDLE_STMT As Integer = 3
     Private Const SQL_HANDLE_DESC As Short = 4
     Private Const SQL_NULL_HANDLE As Short = 0
-    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As Integer) _
+    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As IntPtr) _
                                          As Short
     Private Declare Function SQLFreeHandle Lib "odbc32.dll" _
                 ( _
                     ByVal handleType As Short, _
-                    ByVal Handle As Integer _
+                    ByVal Handle As IntPtr _
                 ) As Short
     Private Declare Function SQLDataSources Lib "ODBC32.DLL" _
-    (ByVal WindowHandle As Integer, _
+    (ByVal WindowHandle As IntPtr, _
     ByVal Direction As Short, _
    <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.VBByRefStr)> _
        ByRef DSNBuffer As String, _
@@ -65,7 +65,7 @@ Module Globals
     ByRef DESCLength As Short) As Short
     Private Declare Function SQLGetDiagRec Lib "odbc32.dll" ( _
                                             ByVal iHType As Short, _
-                                            ByVal lHInput As Integer, _
+                                            ByVal lHInput As IntPtr, _
                                             ByVal iRecNumber As Short, _
                                             <System.Runtime.InteropServices.MarshalAs _
                                             (System.Runtime.InteropServices.UnmanagedType.VBByRefStr)> _
@@ -77,6 +77,14 @@ Module Globals
                                             ByVal iBufferLength As Short, _
                                             ByRef iTextLength As Short) _
                                             As Short
+    ''' <summary>
+    ''' The SQL dialects of the DB types, with the values of DBType.
+    ''' </summary>
+    Public Enum SQLType
+        SQLServer = 0
+        SQLServerExp = 1
+        SQLERV6 = 2
+    End Enum
     Public Enum TableTypes As Short
         All = 1
         User = 2
@@ -93,7 +101,7 @@ Module Globals
         System = TableTypes.System
     End Enum
     Public Function GetDsnList(ByVal DsnType As DsnTypes) As ComboBox 'Returns a combo box with all the DSN's available for this type(DSN,System,.....)
-        Dim env As Integer, rc As Short
+        Dim env As IntPtr, rc As Short
         Dim direction As Short
         Dim DSN As String
         Dim DSNLength As Short
@@ -161,7 +169,7 @@ Module Globals
         env = 0
         DsnName = Nothing
     End Function
-    Private Function ProcessODBCError(ByVal Env As Integer, _
+    Private Function ProcessODBCError(ByVal Env As IntPtr, _
                               ByVal RetVal As Short) As Boolean
         Dim i As Integer
         Dim NativeError As Long

@@ -360,6 +360,7 @@ Public Class MainForm
 
         DBType = MySettings.DBType
         Radius = MySettings.UsingRadius
+        UsingFixedPW = MySettings.UsingFixedPW
         strConn = "DSN=" & DefDSN
 
         If FirstTime = False Then

@@ -1,5 +1,5 @@
 Imports Microsoft.Reporting.WinForms
-Imports Microsoft.Data.Odbc
+Imports System.Data.Odbc
 
 
 ''' <summary>

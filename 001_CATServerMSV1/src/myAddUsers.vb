@@ -1,4 +1,4 @@
-Imports Microsoft.Data.Odbc
+Imports System.Data.Odbc
 
 ''' <summary>
 ''' Detail controls whose Tag is non-empty are bound by name to grid columns; a click copies the

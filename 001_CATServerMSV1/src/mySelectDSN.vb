@@ -106,8 +106,8 @@ Public Class mySelectDSN
     ''' the test and its error is shown, so success means all four tables were reached.
     ''' </summary>
     Private Sub TestDSN_PB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TestDSN_PB.Click
-        Dim TestConn As New Microsoft.Data.Odbc.OdbcConnection("Dsn=" & DSNList_Lst.SelectedItem.ToString)
-        Dim TestCmd As New Microsoft.Data.Odbc.OdbcCommand
+        Dim TestConn As New System.Data.Odbc.OdbcConnection("Dsn=" & DSNList_Lst.SelectedItem.ToString)
+        Dim TestCmd As New System.Data.Odbc.OdbcCommand
 
         Try
             With TestCmd

@@ -1,0 +1,3 @@
+Public Class myPleaseMakeASelection
+
+End Class

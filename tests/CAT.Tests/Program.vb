@@ -1,0 +1,115 @@
+Imports System.Data.Odbc
+Imports Microsoft.Win32
+Imports CATServerMSV1
+
+''' <summary>
+''' Starts the management program as its own start does (settings read anew, a new validator, the
+''' main form's Load), and reaches its tree, panel and the test database (DSN cattest).
+''' </summary>
+Public Module Program
+    Public Const TestDSN As String = "cattest"
+    Public Const AdminPassword As String = "Adm1n-pw"
+
+    Public Function Start() As MainForm
+        Dim form As MainForm = Nothing
+        Ui.Run(Sub()
+                   If CATServerMSV1.My.MyProject.Forms.MainForm.Visible Then CATServerMSV1.My.MyProject.Forms.MainForm.Close()
+                   Globals.MySettings = New AppRegistry
+                   Globals.SCV = New CATSERVERDLL2Lib.Validator
+                   form = CATServerMSV1.My.MyProject.Forms.MainForm
+                   form.Show()
+               End Sub)
+        Return form
+    End Function
+
+    ''' <summary>The main form's default instance, which belongs to the UI thread.</summary>
+    Public Function Form() As MainForm
+        Return Ui.Run(Function() CATServerMSV1.My.MyProject.Forms.MainForm)
+    End Function
+
+    Public Function Panel() As Control
+        Return Form().MyPanel.Controls(0)
+    End Function
+
+    Public Function Node(ByVal name As String) As TreeNode
+        Dim found() As TreeNode = Form().AppTree.Nodes.Find(name, True)
+        Return If(found.Length = 0, Nothing, found(0))
+    End Function
+
+    ''' <summary>Selects a tree node as a click does and returns the panel that it loads.</summary>
+    Public Function Open(ByVal name As String) As Control
+        Return Ui.Run(Function()
+                          Form().AppTree.SelectedNode = Nothing
+                          Form().AppTree.SelectedNode = Node(name)
+                          Return If(Form().MyPanel.Controls.Count = 0, Nothing, Form().MyPanel.Controls(0))
+                      End Function)
+    End Function
+
+    Public Sub ClearSettings()
+        Registry.LocalMachine.DeleteSubKeyTree("Software\SyvaVex", False)
+    End Sub
+
+    Public Function Query(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
+        Using conn As New OdbcConnection("DSN=" & TestDSN), cmd As New OdbcCommand(sql, conn)
+            For Each v As Object In values
+                cmd.Parameters.AddWithValue("?", v)
+            Next
+            conn.Open()
+            Dim result As New DataTable
+            result.Load(cmd.ExecuteReader())
+            Return result
+        End Using
+    End Function
+
+    Public Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
+        Dim rows As DataTable = Query(sql, values)
+        Return If(rows.Rows.Count = 0, Nothing, rows.Rows(0)(0))
+    End Function
+
+    Public Sub ClearDatabase()
+        For Each table As String In {"Users", "EventLog", "Logons", "Server"}
+            Query("DELETE FROM " & table)
+        Next
+    End Sub
+
+    ''' <summary>A first run through the installation screens, as job 1 to 6 walk it.</summary>
+    Public Sub Install(Optional ByVal key As String = "DEMO", Optional ByVal radius As Boolean = True, Optional ByVal fixedPW As Boolean = False)
+        ClearSettings()
+        ClearDatabase()
+        Ui.Reset()
+        Ui.OnDialog(Of WelcomeForm)(Sub(f) Ui.Click(f, "OK_PB"))
+        Start()
+        Ui.Run(Sub()
+                   Dim details As Control = Panel()
+                   Ui.Type(details, "CompanyName_Txt", "Acme Ltd")
+                   Ui.Type(details, "AdminName_Txt", "Jane Admin")
+                   Ui.Type(details, "CATKey_Txt", key)
+                   Ui.Click(details, "SaveDetails_PB")
+                   Dim dsn As Control = Panel()
+                   Dim list As ComboBox = Ui.Find(Of ComboBox)(dsn, "DSNList_Lst")
+                   list.SelectedIndex = list.Items.IndexOf(TestDSN)
+                   Ui.Find(Of ComboBox)(dsn, "DBType_PB").SelectedIndex = 2
+                   Ui.Click(dsn, "TestDSN_PB")
+                   Ui.Click(dsn, "ConfirmDSN_PB")
+                   Dim init As Control = Panel()
+                   Ui.Find(Of CheckBox)(init, "UsingRadius_Ck").Checked = radius
+                   Ui.Find(Of CheckBox)(init, "UsingFixedPW_Ck").Checked = fixedPW
+                   Ui.Click(init, "Init_PB")
+                   Dim adminPW As Control = Panel()
+                   Ui.Type(adminPW, "NewPW_Txt", AdminPassword)
+                   Ui.Type(adminPW, "RetypeAdminPW_Txt", AdminPassword)
+                   Ui.Click(adminPW, "SavePW_PB")
+               End Sub)
+    End Sub
+
+    ''' <summary>A later start of an installed program, logging in as root.</summary>
+    Public Function Login(Optional ByVal password As String = AdminPassword) As MainForm
+        Ui.Reset()
+        Ui.OnDialog(Of frmLogin)(Sub(f)
+                                     Ui.Type(f, "User_Txt", "root")
+                                     Ui.Type(f, "PW_Txt", password)
+                                     Ui.Click(f, "cmdOK")
+                                 End Sub)
+        Return Start()
+    End Function
+End Module

@@ -1,0 +1,110 @@
+Imports System.Threading
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's WinForms code on one UI thread, as the program does, and answers its modal
+''' dialogs the way a user would: message boxes with the queued answers (OK by default), other
+''' dialogs with the handler queued for their type (closed unanswered when none is queued).
+''' </summary>
+Public Module Ui
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly Answers As New Queue(Of DialogResult)
+    Private ReadOnly Handlers As New List(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private ReadOnly Seen As New HashSet(Of Form)
+    Private host As Control
+
+    Public Sub Run(ByVal work As Action)
+        If host Is Nothing Then StartUiThread()
+        Dim failure As Exception = Nothing
+        host.Invoke(New MethodInvoker(Sub()
+                                          Try
+                                              work()
+                                          Catch ex As Exception
+                                              failure = ex
+                                          End Try
+                                      End Sub))
+        If failure IsNot Nothing Then Throw New Exception("UI work failed: " & failure.ToString(), failure)
+    End Sub
+
+    Public Function Run(Of T)(ByVal work As Func(Of T)) As T
+        Dim result As T
+        Run(Sub() result = work())
+        Return result
+    End Function
+
+    Private Sub StartUiThread()
+        Dim ready As New ManualResetEvent(False)
+        Dim thread As New Thread(Sub()
+                                     host = New Control()
+                                     host.CreateControl()
+                                     Dim h As IntPtr = host.Handle
+                                     Dim pump As New Windows.Forms.Timer With {.Interval = 100}
+                                     AddHandler pump.Tick, AddressOf AnswerDialogs
+                                     pump.Start()
+                                     ready.Set()
+                                     Application.Run()
+                                 End Sub)
+        thread.SetApartmentState(ApartmentState.STA)
+        thread.IsBackground = True
+        thread.Start()
+        ready.WaitOne()
+    End Sub
+
+    Public Sub Answer(ByVal ParamArray results() As DialogResult)
+        For Each r As DialogResult In results
+            Answers.Enqueue(r)
+        Next
+    End Sub
+
+    Public Sub OnDialog(Of T As Form)(ByVal handler As Action(Of T))
+        Handlers.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) handler(CType(f, T))))
+    End Sub
+
+    Public Sub Reset()
+        Messages.Clear()
+        Answers.Clear()
+        Handlers.Clear()
+    End Sub
+
+    Public Function LastMessage() As String
+        Return If(Messages.Count = 0, "", Messages(Messages.Count - 1))
+    End Function
+
+    Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Modal OrElse Seen.Contains(f) Then Continue For
+            Seen.Add(f)
+            Dim textField As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If textField IsNot Nothing Then
+                Messages.Add(f.Text & ": " & CStr(textField.GetValue(f)))
+                f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+                Continue For
+            End If
+            Dim index As Integer = Handlers.FindIndex(Function(h) h.Key Is f.GetType())
+            If index < 0 Then
+                Messages.Add("Dialog: " & f.Text)
+                f.Close()
+            Else
+                Dim handler As Action(Of Form) = Handlers(index).Value
+                Handlers.RemoveAt(index)
+                handler(f)
+            End If
+        Next
+    End Sub
+
+    Public Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Dim found() As Control = parent.Controls.Find(name, True)
+        If found.Length = 0 Then Throw New Exception("No control " & name & " in " & parent.Name)
+        Return CType(found(0), T)
+    End Function
+
+    Public Sub Type(ByVal parent As Control, ByVal name As String, ByVal text As String)
+        Find(Of Control)(parent, name).Text = text
+    End Sub
+
+    Public Sub Click(ByVal parent As Control, ByVal name As String)
+        Find(Of Button)(parent, name).PerformClick()
+    End Sub
+End Module
