@@ -69,16 +69,15 @@ Public Class MainForm
             Case "StartMonitor"
                 ' The Monitor is started at most once. If it is already running, the user is told
                 ' and nothing is started.
-                If ProcessIsActive("CATMonitor.exe") Then
+                If ProcessIsActive("CATMonitor") Then
                     MsgBox("CAT Monitor is already open.", MsgBoxStyle.Information, "CAT Monitor")
                     Exit Sub
                 End If
-                ' Existence is checked in StartupPath. The relative FileName is then started from
-                ' that same folder through WorkingDirectory.
+                ' Existence is checked in StartupPath, and the Monitor is started from that folder.
                 If IO.File.Exists(Application.StartupPath & "\CATMonitor.exe") Then
                     Dim myprocess As New Process
                     Try
-                        myprocess.StartInfo.FileName = "CATMonitor.exe"
+                        myprocess.StartInfo.FileName = IO.Path.Combine(Application.StartupPath, "CATMonitor.exe")
                         myprocess.StartInfo.WorkingDirectory = Application.StartupPath
                         myprocess.Start()
                         Exit Sub
@@ -181,7 +180,7 @@ Public Class MainForm
                 Dim myprocess As New Process
                 Try
                     myprocess.StartInfo.FileName = "write.exe"
-                    myprocess.StartInfo.Arguments = "etc\raddb\users"
+                    myprocess.StartInfo.Arguments = """etc\raddb\users"""
                     myprocess.StartInfo.WindowStyle = ProcessWindowStyle.Normal
                     myprocess.StartInfo.UseShellExecute = False
                     myprocess.StartInfo.WorkingDirectory = MySettings.RadiusPATH
@@ -224,7 +223,7 @@ Public Class MainForm
                 Dim myprocess As New Process
                 Try
                     myprocess.StartInfo.FileName = "write.exe"
-                    myprocess.StartInfo.Arguments = "etc\raddb\clients.conf"
+                    myprocess.StartInfo.Arguments = """etc\raddb\clients.conf"""
                     myprocess.StartInfo.WindowStyle = ProcessWindowStyle.Normal
                     myprocess.StartInfo.UseShellExecute = False
                     myprocess.StartInfo.WorkingDirectory = MySettings.RadiusPATH

@@ -90,8 +90,8 @@ Public Class myStartStopRadius
             With myRA
                 ' Paths resolve from RadiusPATH\bin, so "-d ../etc/raddb" points at
                 ' RadiusPATH\etc\raddb.
-                .StartInfo.WorkingDirectory = MySettings.RadiusPATH & "\bin\"
-                .StartInfo.FileName = "radiusd.exe"
+                .StartInfo.WorkingDirectory = IO.Path.Combine(MySettings.RadiusPATH, "bin")
+                .StartInfo.FileName = IO.Path.Combine(MySettings.RadiusPATH, "bin", "radiusd.exe")
                 .StartInfo.Arguments = "-d ../etc/raddb -AX"
                 .StartInfo.WindowStyle = ProcessWindowStyle.Normal
                 .StartInfo.CreateNoWindow = False

@@ -120,8 +120,8 @@ Public Class CATService : Inherits System.ServiceProcess.ServiceBase
                     .StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                     ' The relative -d path below resolves from this folder: with "C:\radius" the
                     ' config folder is "C:\radius\etc\raddb".
-                    .StartInfo.WorkingDirectory = RadiusPath & "\bin\"
-                    .StartInfo.FileName = "radiusd.exe"
+                    .StartInfo.WorkingDirectory = IO.Path.Combine(RadiusPath, "bin")
+                    .StartInfo.FileName = IO.Path.Combine(RadiusPath, "bin", "radiusd.exe")
 
                     ' The match is case-sensitive, so any value other than exactly "Debug" starts
                     ' in normal mode with a hidden window.

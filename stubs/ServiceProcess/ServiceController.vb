@@ -32,8 +32,10 @@ Public Class ServiceController
         Dim services As RegistryKey = Registry.LocalMachine.OpenSubKey(ServicesKey)
         If services Is Nothing Then Return list.ToArray()
         For Each name As String In services.GetSubKeyNames()
-            Dim image As Object = services.OpenSubKey(name).GetValue("ImagePath")
-            If image IsNot Nothing Then list.Add(New ServiceController(name, CStr(image).Trim(""""c)))
+            ' Mono's registry keeps key names in lower case, so the name is kept as a value too.
+            Dim service As RegistryKey = services.OpenSubKey(name)
+            Dim image As Object = service.GetValue("ImagePath")
+            If image IsNot Nothing Then list.Add(New ServiceController(CStr(service.GetValue("ServiceName", name)), CStr(image).Trim(""""c)))
         Next
         Return list.ToArray()
     End Function

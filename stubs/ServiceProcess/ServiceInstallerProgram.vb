@@ -19,6 +19,7 @@ Public Module ServiceInstallerProgram
                 Dim service As ServiceInstaller = TryCast(part, ServiceInstaller)
                 If service Is Nothing Then Continue For
                 Dim key As RegistryKey = Registry.LocalMachine.CreateSubKey(ServiceController.ServicesKey & "\" & service.ServiceName)
+                key.SetValue("ServiceName", service.ServiceName)
                 key.SetValue("ImagePath", image)
                 key.SetValue("DisplayName", service.DisplayName & "")
                 key.SetValue("Description", service.Description & "")
