@@ -49,9 +49,12 @@ Public Class myAddUsers
                 t = UsersView1.Columns.Item(obj.tag).Index
                 M = obj.GetType.Name
                 Select Case M
-                    Case "TextBox", "DateTimePicker"
+                    Case "TextBox"
                         ' Appending "" lets an empty cell show as an empty box.
                         obj.text = UsersView1.CurrentRow.Cells(t).Value & ""
+                    Case "DateTimePicker"
+                        ' The date itself is given, since Mono's picker reads Text only in its own format.
+                        If IsDate(UsersView1.CurrentRow.Cells(t).Value) Then obj.Value = UsersView1.CurrentRow.Cells(t).Value
                     Case "ComboBox"
                         obj.text = UsersView1.CurrentRow.Cells(t).Value & ""
                     Case "CheckBox"

@@ -50,6 +50,8 @@ Public Class Validator
     ''' <summary>One time window in seconds, and the windows before the current one still accepted.</summary>
     Public Const TimeStep As Integer = 30
     Public Const AcceptedPastWindows As Integer = 1
+    ''' <summary>The administrator that Initialize creates expires only after this many years.</summary>
+    Public Const AdminYears As Integer = 100
     Private ReadOnly sessions As New List(Of AdminSession)
 
     Private Function Query(ByVal SQL As String, ByVal ParamArray Values() As Object) As DataTable
@@ -84,8 +86,8 @@ Public Class Validator
         If Initialized <> 0 Then Return ReturnCodes.RC_ALREADY_INITIALIZED
         Query("INSERT INTO Server (InitDate, AdminID, RegKey) VALUES (?, ?, ?)", Now, AdminID, RegKey & "")
         If FindUser(AdminID) Is Nothing Then
-            Query("INSERT INTO Users (LoginName, FullName, CreationDate, Enabled, Administrator, Creator, Random, PasswordHash) VALUES (?, ?, ?, 1, 1, ?, ?, ?)", _
-                  AdminID, "Administrator", Now, AdminID, NewSecret(), HashPassword(Password))
+            Query("INSERT INTO Users (LoginName, FullName, CreationDate, ExpirationDate, Enabled, Administrator, Creator, Random, PasswordHash) VALUES (?, ?, ?, ?, 1, 1, ?, ?, ?)", _
+                  AdminID, "Administrator", Now, Now.AddYears(AdminYears), AdminID, NewSecret(), HashPassword(Password))
         Else
             Query("UPDATE Users SET Enabled = 1, Administrator = 1, PasswordHash = ? WHERE LoginName = ?", HashPassword(Password), AdminID)
         End If

@@ -73,8 +73,10 @@ Public Module Ui
     End Function
 
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        ' A modal form that was closed may be shown again (a default instance), and is answered again.
+        Seen.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Modal OrElse Seen.Contains(f) Then Continue For
+            If Not f.Modal OrElse Not f.Visible OrElse Seen.Contains(f) Then Continue For
             Seen.Add(f)
             Dim textField As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If textField IsNot Nothing Then
@@ -107,4 +109,23 @@ Public Module Ui
     Public Sub Click(ByVal parent As Control, ByVal name As String)
         Find(Of Button)(parent, name).PerformClick()
     End Sub
+End Module
+
+Public Module Grids
+    ''' <summary>Clicks a grid row's cell as a user does: it becomes current and CellClick is raised.</summary>
+    Public Sub ClickRow(ByVal grid As DataGridView, ByVal column As String, ByVal value As String)
+        For Each row As DataGridViewRow In grid.Rows
+            If CStr(row.Cells(column).Value & "") = value Then
+                grid.CurrentCell = row.Cells(column)
+                GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                    .Invoke(grid, {New DataGridViewCellEventArgs(row.Cells(column).ColumnIndex, row.Index)})
+                Return
+            End If
+        Next
+        Throw New Exception("No row with " & column & " = " & value)
+    End Sub
+
+    Public Function Column(ByVal grid As DataGridView, ByVal name As String) As List(Of String)
+        Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(name).Value & "")).ToList()
+    End Function
 End Module

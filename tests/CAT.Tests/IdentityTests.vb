@@ -1,0 +1,142 @@
+Imports CATServerMSV1
+
+''' <summary>Identity Manager, Identity OTP Details and Change Admin Password (jobs 9, 11, 12).</summary>
+Public Class IdentityTests
+    Public Sub New()
+        Program.Install()
+        Program.Login()
+    End Sub
+
+    Private Function AddIdentity(ByVal login As String, ByVal email As String) As String
+        Return Ui.Run(Function()
+                          Ui.Messages.Clear()
+                          Dim page As Control = Program.Open("AddUser")
+                          Ui.Find(Of Control)(page, "LoginName_Txt").Text = login
+                          Ui.Type(page, "FullName_Txt", login & " Full")
+                          Ui.Type(page, "Email_Txt", email)
+                          Ui.Find(Of ComboBox)(page, "OrgUnit_PD").Text = "Sales"
+                          Program.Form().AddUser.PerformClick()
+                          Return Ui.LastMessage()
+                      End Function)
+    End Function
+
+    Private Function Users() As DataGridView
+        Return Ui.Run(Function() Ui.Find(Of DataGridView)(Program.Panel(), "UsersView1"))
+    End Function
+
+    <Fact>
+    Public Sub IdentityManagerAddsListsAndRefusesBadEntries()
+        AddIdentity("alice", "alice@example.com")
+        AddIdentity("bob", "")
+        Assert.Equal({"root", "alice", "bob"}, Ui.Run(Function() Grids.Column(Users(), "LoginName")).ToArray())
+        Assert.Equal("Sales", CStr(Program.Scalar("SELECT OrgUnit FROM Users WHERE LoginName = 'alice'")))
+        Assert.Contains("Missing Login Name", AddIdentity("", ""))
+        Assert.Contains("Email Invalid", AddIdentity("carol", "not-an-email"))
+        Assert.Contains("User already exists", AddIdentity("alice", ""))
+        Ui.Run(Sub() Globals.UsingFixedPW = True)
+        Try
+            Assert.Contains("Password is Required", AddIdentity("dave", ""))
+        Finally
+            Ui.Run(Sub() Globals.UsingFixedPW = False)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub IdentityManagerUpdatesDisablesEnablesRandomizesAndDeletes()
+        AddIdentity("alice", "alice@example.com")
+        Dim secret As String = CStr(Program.Scalar("SELECT Random FROM Users WHERE LoginName = 'alice'"))
+        Ui.Run(Sub()
+                   Dim page As Control = Program.Panel()
+                   Dim main As MainForm = Program.Form()
+                   Grids.ClickRow(Users(), "LoginName", "alice")
+                   Assert.Equal("alice@example.com", Ui.Find(Of Control)(page, "Email_Txt").Text)
+                   Ui.Type(page, "Comment_Txt", "night shift")
+                   main.UpdateUser.PerformClick()
+                   Grids.ClickRow(Users(), "LoginName", "alice")
+                   main.UserDisable.PerformClick()
+                   Assert.False(CBool(Program.Scalar("SELECT Enabled FROM Users WHERE LoginName = 'alice'")))
+                   Grids.ClickRow(Users(), "LoginName", "alice")
+                   main.UserEnable.PerformClick()
+                   Assert.True(CBool(Program.Scalar("SELECT Enabled FROM Users WHERE LoginName = 'alice'")))
+                   Grids.ClickRow(Users(), "LoginName", "alice")
+                   main.Randomize.PerformClick()
+                   Assert.Contains("the new SecretData", Ui.LastMessage())
+                   Assert.NotEqual(secret, CStr(Program.Scalar("SELECT Random FROM Users WHERE LoginName = 'alice'")))
+                   Grids.ClickRow(Users(), "LoginName", "root")
+                   main.DeleteUser.PerformClick()
+                   Assert.Contains("Root id can not be removed.", Ui.LastMessage())
+                   Grids.ClickRow(Users(), "LoginName", "alice")
+                   main.DeleteUser.PerformClick()
+               End Sub)
+        Assert.Equal(0L, CLng(Program.Scalar("SELECT COUNT(*) FROM Users WHERE LoginName = 'alice'")))
+        Assert.Equal(1L, CLng(Program.Scalar("SELECT COUNT(*) FROM EventLog WHERE EventID = 8 AND Description = 'Identity removed by administrator'")))
+        Assert.Equal(1L, CLng(Program.Scalar("SELECT COUNT(*) FROM QEventsLog WHERE EventID = 8")))
+    End Sub
+
+    <Fact>
+    Public Sub IdentityManagerLocatesResetsAndClears()
+        AddIdentity("alice", "")
+        AddIdentity("bob", "")
+        Ui.OnDialog(Of DataFilterForm)(Sub(f)
+                                           Ui.Type(f, "LoginName_Txt", "bo")
+                                           Ui.Click(f, "Execute_PB")
+                                       End Sub)
+        Ui.Run(Sub() Program.Form().Locate.PerformClick())
+        Assert.Equal({"bob"}, Ui.Run(Function() Grids.Column(Users(), "LoginName")).ToArray())
+        Ui.Run(Sub() Program.Form().ResetSelection.PerformClick())
+        Assert.Equal(3, Ui.Run(Function() Users().Rows.Count))
+        Ui.Run(Sub()
+                   Grids.ClickRow(Users(), "LoginName", "bob")
+                   Program.Form().Clear.PerformClick()
+                   Assert.Equal("", Ui.Find(Of Control)(Program.Panel(), "LoginName_Txt").Text)
+               End Sub)
+    End Sub
+
+    Private Function Verify(ByVal login As String, ByVal otp As Func(Of String, String)) As String
+        Return Ui.Run(Function()
+                          Dim page As Control = Program.Panel()
+                          Grids.ClickRow(Users(), "LoginName", login)
+                          Ui.Type(page, "VerifyOTP_Txt", otp(Ui.Find(Of Control)(page, "OTP_Txt").Text))
+                          Ui.Click(page, "Verify_PB")
+                          Return Ui.LastMessage()
+                      End Function)
+    End Function
+
+    <Fact>
+    Public Sub IdentityOTPDetailsShowsAndVerifiesTheOneTimePassword()
+        AddIdentity("alice", "")
+        AddIdentity("bob", "")
+        Dim page As Control = Program.Open("UserOTPDetails")
+        Ui.Run(Sub() Grids.ClickRow(Users(), "LoginName", "alice"))
+        Dim secret As String = CStr(Program.Scalar("SELECT Random FROM Users WHERE LoginName = 'alice'"))
+        Assert.Equal(secret, Ui.Run(Function() Ui.Find(Of Control)(page, "SecretData_Txt").Text))
+        Assert.Matches("^\d{6}$", Ui.Run(Function() Ui.Find(Of Control)(page, "OTP_Txt").Text))
+
+        Assert.Contains("OTP was verified successfuly.", Verify("alice", Function(otp) otp))
+        Assert.Contains("One time password already used", Verify("alice", Function(otp) otp))
+        Assert.Contains("Wrong one time password", Verify("bob", Function(otp) If(otp = "000000", "111111", "000000")))
+        Program.Query("UPDATE Users SET Enabled = 0 WHERE LoginName = 'bob'")
+        Assert.Contains("User disabled", Verify("bob", Function(otp) otp))
+        Program.Query("UPDATE Users SET Enabled = 1, ExpirationDate = ? WHERE LoginName = 'bob'", Now.AddDays(-1))
+        Assert.Contains("Account expired", Verify("bob", Function(otp) otp))
+        Assert.Equal(1L, CLng(Program.Scalar("SELECT COUNT(*) FROM QLogons WHERE LoginName = 'alice'")))
+        Assert.Equal(4L, CLng(Program.Scalar("SELECT COUNT(*) FROM EventLog WHERE EventID IN (3, 4, 8, 9)")))
+    End Sub
+
+    <Fact>
+    Public Sub ChangeAdminPasswordTakesEffectAtTheNextLogin()
+        Dim page As Control = Program.Open("ChangeAdminPW")
+        Ui.Run(Sub()
+                   Ui.Type(page, "NewPW_Txt", "n3w-pass")
+                   Ui.Type(page, "RetypeAdminPW_Txt", "other")
+                   Ui.Click(page, "SavePW_PB")
+                   Assert.Contains("check that it matches", Ui.LastMessage())
+                   Ui.Type(page, "RetypeAdminPW_Txt", "n3w-pass")
+                   Ui.Click(page, "SavePW_PB")
+                   Assert.Contains("password was succeessfuly changed", Ui.LastMessage())
+               End Sub)
+        Program.Login("n3w-pass")
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.Contains("Invalid Password"))
+        Assert.Equal("myAddUsers", Ui.Run(Function() Program.Panel().Name))
+    End Sub
+End Class
