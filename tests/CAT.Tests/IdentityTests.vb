@@ -7,35 +7,22 @@ Public Class IdentityTests
         Program.Login()
     End Sub
 
-    Private Function AddIdentity(ByVal login As String, ByVal email As String) As String
-        Return Ui.Run(Function()
-                          Ui.Messages.Clear()
-                          Dim page As Control = Program.Open("AddUser")
-                          Ui.Find(Of Control)(page, "LoginName_Txt").Text = login
-                          Ui.Type(page, "FullName_Txt", login & " Full")
-                          Ui.Type(page, "Email_Txt", email)
-                          Ui.Find(Of ComboBox)(page, "OrgUnit_PD").Text = "Sales"
-                          Program.Form().AddUser.PerformClick()
-                          Return Ui.LastMessage()
-                      End Function)
-    End Function
-
     Private Function Users() As DataGridView
-        Return Ui.Run(Function() Ui.Find(Of DataGridView)(Program.Panel(), "UsersView1"))
+        Return Program.Grid("UsersView1")
     End Function
 
     <Fact>
     Public Sub IdentityManagerAddsListsAndRefusesBadEntries()
-        AddIdentity("alice", "alice@example.com")
-        AddIdentity("bob", "")
+        Program.AddIdentity("alice", "alice@example.com")
+        Program.AddIdentity("bob", "")
         Assert.Equal({"root", "alice", "bob"}, Ui.Run(Function() Grids.Column(Users(), "LoginName")).ToArray())
         Assert.Equal("Sales", CStr(Program.Scalar("SELECT OrgUnit FROM Users WHERE LoginName = 'alice'")))
-        Assert.Contains("Missing Login Name", AddIdentity("", ""))
-        Assert.Contains("Email Invalid", AddIdentity("carol", "not-an-email"))
-        Assert.Contains("User already exists", AddIdentity("alice", ""))
+        Assert.Contains("Missing Login Name", Program.AddIdentity("", ""))
+        Assert.Contains("Email Invalid", Program.AddIdentity("carol", "not-an-email"))
+        Assert.Contains("User already exists", Program.AddIdentity("alice", ""))
         Ui.Run(Sub() Globals.UsingFixedPW = True)
         Try
-            Assert.Contains("Password is Required", AddIdentity("dave", ""))
+            Assert.Contains("Password is Required", Program.AddIdentity("dave", ""))
         Finally
             Ui.Run(Sub() Globals.UsingFixedPW = False)
         End Try
@@ -43,7 +30,7 @@ Public Class IdentityTests
 
     <Fact>
     Public Sub IdentityManagerUpdatesDisablesEnablesRandomizesAndDeletes()
-        AddIdentity("alice", "alice@example.com")
+        Program.AddIdentity("alice", "alice@example.com")
         Dim secret As String = CStr(Program.Scalar("SELECT Random FROM Users WHERE LoginName = 'alice'"))
         Ui.Run(Sub()
                    Dim page As Control = Program.Panel()
@@ -75,8 +62,8 @@ Public Class IdentityTests
 
     <Fact>
     Public Sub IdentityManagerLocatesResetsAndClears()
-        AddIdentity("alice", "")
-        AddIdentity("bob", "")
+        Program.AddIdentity("alice", "")
+        Program.AddIdentity("bob", "")
         Ui.OnDialog(Of DataFilterForm)(Sub(f)
                                            Ui.Type(f, "LoginName_Txt", "bo")
                                            Ui.Click(f, "Execute_PB")
@@ -92,33 +79,23 @@ Public Class IdentityTests
                End Sub)
     End Sub
 
-    Private Function Verify(ByVal login As String, ByVal otp As Func(Of String, String)) As String
-        Return Ui.Run(Function()
-                          Dim page As Control = Program.Panel()
-                          Grids.ClickRow(Users(), "LoginName", login)
-                          Ui.Type(page, "VerifyOTP_Txt", otp(Ui.Find(Of Control)(page, "OTP_Txt").Text))
-                          Ui.Click(page, "Verify_PB")
-                          Return Ui.LastMessage()
-                      End Function)
-    End Function
-
     <Fact>
     Public Sub IdentityOTPDetailsShowsAndVerifiesTheOneTimePassword()
-        AddIdentity("alice", "")
-        AddIdentity("bob", "")
+        Program.AddIdentity("alice", "")
+        Program.AddIdentity("bob", "")
         Dim page As Control = Program.Open("UserOTPDetails")
         Ui.Run(Sub() Grids.ClickRow(Users(), "LoginName", "alice"))
         Dim secret As String = CStr(Program.Scalar("SELECT Random FROM Users WHERE LoginName = 'alice'"))
         Assert.Equal(secret, Ui.Run(Function() Ui.Find(Of Control)(page, "SecretData_Txt").Text))
         Assert.Matches("^\d{6}$", Ui.Run(Function() Ui.Find(Of Control)(page, "OTP_Txt").Text))
 
-        Assert.Contains("OTP was verified successfuly.", Verify("alice", Function(otp) otp))
-        Assert.Contains("One time password already used", Verify("alice", Function(otp) otp))
-        Assert.Contains("Wrong one time password", Verify("bob", Function(otp) If(otp = "000000", "111111", "000000")))
+        Assert.Contains("OTP was verified successfuly.", Program.Verify("alice", Function(otp) otp))
+        Assert.Contains("One time password already used", Program.Verify("alice", Function(otp) otp))
+        Assert.Contains("Wrong one time password", Program.Verify("bob", Function(otp) If(otp = "000000", "111111", "000000")))
         Program.Query("UPDATE Users SET Enabled = 0 WHERE LoginName = 'bob'")
-        Assert.Contains("User disabled", Verify("bob", Function(otp) otp))
+        Assert.Contains("User disabled", Program.Verify("bob", Function(otp) otp))
         Program.Query("UPDATE Users SET Enabled = 1, ExpirationDate = ? WHERE LoginName = 'bob'", Now.AddDays(-1))
-        Assert.Contains("Account expired", Verify("bob", Function(otp) otp))
+        Assert.Contains("Account expired", Program.Verify("bob", Function(otp) otp))
         Assert.Equal(1L, CLng(Program.Scalar("SELECT COUNT(*) FROM QLogons WHERE LoginName = 'alice'")))
         Assert.Equal(4L, CLng(Program.Scalar("SELECT COUNT(*) FROM EventLog WHERE EventID IN (3, 4, 8, 9)")))
     End Sub

@@ -112,4 +112,45 @@ Public Module Program
                                  End Sub)
         Return Start()
     End Function
+
+    Public Function Grid(ByVal name As String) As DataGridView
+        Return Ui.Run(Function() Ui.Find(Of DataGridView)(Panel(), name))
+    End Function
+
+    ''' <summary>Adds an identity through Identity Manager; returns the last message shown.</summary>
+    Public Function AddIdentity(ByVal login As String, ByVal email As String, Optional ByVal orgUnit As String = "Sales") As String
+        Return Ui.Run(Function()
+                          Ui.Messages.Clear()
+                          Dim page As Control = Open("AddUser")
+                          Ui.Type(page, "LoginName_Txt", login)
+                          Ui.Type(page, "FullName_Txt", login & " Full")
+                          Ui.Type(page, "Email_Txt", email)
+                          Ui.Find(Of ComboBox)(page, "OrgUnit_PD").Text = orgUnit
+                          Form().AddUser.PerformClick()
+                          Return Ui.LastMessage()
+                      End Function)
+    End Function
+
+    ''' <summary>Verifies an OTP in Identity OTP Details: otp turns the shown OTP into the one typed.</summary>
+    Public Function Verify(ByVal login As String, ByVal otp As Func(Of String, String)) As String
+        Return Ui.Run(Function()
+                          If Panel().Name <> "myUserOTPDetails" Then Open("UserOTPDetails")
+                          Dim page As Control = Panel()
+                          Grids.ClickRow(Ui.Find(Of DataGridView)(page, "UsersView1"), "LoginName", login)
+                          Ui.Type(page, "VerifyOTP_Txt", otp(Ui.Find(Of Control)(page, "OTP_Txt").Text))
+                          Ui.Click(page, "Verify_PB")
+                          Return Ui.LastMessage()
+                      End Function)
+    End Function
+
+    ''' <summary>An Enterprise installation with alice (Sales) and bob (Support), each logged on once, and one refused logon of bob.</summary>
+    Public Sub InstallWithActivity()
+        Install("AAAD-B-C-7")
+        Login()
+        AddIdentity("alice", "alice@example.com")
+        AddIdentity("bob", "", "Support")
+        Verify("alice", Function(otp) otp)
+        Verify("bob", Function(otp) otp)
+        Verify("bob", Function(otp) otp)
+    End Sub
 End Module

@@ -91,7 +91,8 @@ Public Module Ui
             Else
                 Dim handler As Action(Of Form) = Handlers(index).Value
                 Handlers.RemoveAt(index)
-                handler(f)
+                ' Run after this tick, so that a dialog that the handler opens is answered too.
+                host.BeginInvoke(New MethodInvoker(Sub() handler(f)))
             End If
         Next
     End Sub
