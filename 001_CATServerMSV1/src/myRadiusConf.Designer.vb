@@ -186,7 +186,6 @@ Partial Class myRadiusConf
         Me.btnVerReset.Size = New System.Drawing.Size(75, 23)
         Me.btnVerReset.TabIndex = 14
         Me.btnVerReset.Text = "Reset"
-        Me.btnVerReset.Visible = False
         '
         'Label2
         '
@@ -203,7 +202,6 @@ Partial Class myRadiusConf
         Me.Label1.Size = New System.Drawing.Size(120, 23)
         Me.Label1.TabIndex = 12
         Me.Label1.Text = "Verify OTP Executable"
-        Me.Label1.Visible = False
         '
         'txtVerifyOTP
         '
@@ -211,7 +209,6 @@ Partial Class myRadiusConf
         Me.txtVerifyOTP.Name = "txtVerifyOTP"
         Me.txtVerifyOTP.Size = New System.Drawing.Size(384, 20)
         Me.txtVerifyOTP.TabIndex = 11
-        Me.txtVerifyOTP.Visible = False
         '
         'btnVerUpdate
         '
@@ -220,7 +217,6 @@ Partial Class myRadiusConf
         Me.btnVerUpdate.Size = New System.Drawing.Size(75, 23)
         Me.btnVerUpdate.TabIndex = 15
         Me.btnVerUpdate.Text = "Update"
-        Me.btnVerUpdate.Visible = False
         '
         'groupBox2
         '

@@ -154,3 +154,26 @@ Public Module Program
         Verify("bob", Function(otp) otp)
     End Sub
 End Module
+
+''' <summary>Programs that the management program starts, found by their command line.</summary>
+Public Module Commands
+    Public Function Running(ByVal pattern As String) As List(Of String)
+        Dim pgrep As Process = Process.Start(New ProcessStartInfo("pgrep", "-af """ & pattern & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim found As String = pgrep.StandardOutput.ReadToEnd()
+        pgrep.WaitForExit()
+        Return found.Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Where(Function(l) Not l.Contains("pgrep")).ToList()
+    End Function
+
+    ''' <summary>Waits until the number of commands that match pattern is count; returns them.</summary>
+    Public Function WaitFor(ByVal pattern As String, Optional ByVal count As Integer = 1) As List(Of String)
+        Dim deadline As Date = Now.AddSeconds(20)
+        Do While Running(pattern).Count <> count AndAlso Now < deadline
+            Threading.Thread.Sleep(200)
+        Loop
+        Return Running(pattern)
+    End Function
+
+    Public Sub Kill(ByVal pattern As String)
+        Process.Start("pkill", "-f """ & pattern & """").WaitForExit()
+    End Sub
+End Module
