@@ -39,7 +39,7 @@ Public Class CATMonitorForm
             If processlist.Length <> 0 Then
                 MsgBox("CAT Management System is already running.")
             Else
-                CatMSManagementSystem.StartInfo.FileName = Application.StartupPath + "\CATServerMSV1.exe"
+                CatMSManagementSystem.StartInfo.FileName = IO.Path.Combine(Application.StartupPath, "CATServerMSV1.exe")
                 CatMSManagementSystem.Start()
             End If
 
