@@ -59,6 +59,8 @@ Public Class InstallationTests
                    Ui.Click(Program.Panel(), "Back_PB")
                    Assert.Equal("myCompanyDetails", Program.Panel().Name)
                End Sub)
+        Assert.Equal("myCompanyDetails", Program.Open("AddUser").Name)
+        Assert.Contains("Please finish the installation first.", Ui.LastMessage())
     End Sub
 
     <Fact>
