@@ -34,7 +34,19 @@ Public Module Ui
         Return result
     End Function
 
+    Private Declare Function XOpenDisplay Lib "libX11.so.6" (ByVal name As IntPtr) As IntPtr
+    Private Declare Function XCloseDisplay Lib "libX11.so.6" (ByVal display As IntPtr) As Integer
+
     Private Sub StartUiThread()
+        ' WinForms opens the display once per process; wait until the X server takes connections.
+        For attempt As Integer = 1 To 50
+            Dim display As IntPtr = XOpenDisplay(IntPtr.Zero)
+            If display <> IntPtr.Zero Then
+                XCloseDisplay(display)
+                Exit For
+            End If
+            Thread.Sleep(200)
+        Next
         Dim ready As New ManualResetEvent(False)
         Dim thread As New Thread(Sub()
                                      host = New Control()
