@@ -45,7 +45,7 @@ Public Module Ui
                 XCloseDisplay(display)
                 Exit For
             End If
-            Thread.Sleep(200)
+            Threading.Thread.Sleep(200)
         Next
         Dim ready As New ManualResetEvent(False)
         Dim thread As New Thread(Sub()
