@@ -346,8 +346,11 @@ Public Class AppRegistry
         Dim Count As Integer
         Dim KeyNum As Long = 0
         my_SystemType = "SMB"
-        ' The exact key DEMO always gives SMB, and nothing is saved.
-        If my_CompanyCATKey = "DEMO" Then Exit Sub
+        ' The exact key DEMO always gives SMB, which is saved too, so that a later start keeps it.
+        If my_CompanyCATKey = "DEMO" Then
+            SaveKey("SystemType", my_SystemType)
+            Exit Sub
+        End If
 
         For Count = 1 To 3
             KeyNum = KeyNum + InStr("ABCDEFGHIJKLMNOPQRSTUVWXYZ", UCase(Mid(my_CompanyCATKey, Count, 1)))

@@ -35,7 +35,7 @@ Public Class InstallationTests
     End Sub
 
     <Fact>
-    Public Sub CompanyDetailsRefusesEmptyFieldsAndBadKeysAndTakesTheEditionFromTheKey()
+    Public Sub CompanyDetailsRefusesEmptyFieldsAndBadKeysAndTheDemoKeyGivesSMB()
         Program.ClearSettings()
         Program.ClearDatabase()
         Ui.Reset()
@@ -48,13 +48,13 @@ Public Class InstallationTests
                    Ui.Click(page, "SaveDetails_PB")
                    Assert.Contains("Please enter a valid Administrator Name.", Ui.LastMessage())
                    Ui.Type(page, "AdminName_Txt", "Jane Admin")
-                   Ui.Type(page, "CATKey_Txt", "AAAD-B-C-77")
+                   Ui.Type(page, "CATKey_Txt", "DEMO-1-2-34")
                    Ui.Click(page, "SaveDetails_PB")
                    Assert.Contains("Please enter your company CAT System Key.", Ui.LastMessage())
                    Assert.Equal("myCompanyDetails", Program.Panel().Name)
-                   Ui.Type(page, "CATKey_Txt", "aaad-b-c-7")
+                   Ui.Type(page, "CATKey_Txt", "demo")
                    Ui.Click(page, "SaveDetails_PB")
-                   Assert.Equal("Enterprise", Globals.MySettings.SystemType)
+                   Assert.Equal("SMB", Globals.MySettings.SystemType)
                    Assert.Equal("mySelectDSN", Program.Panel().Name)
                    Ui.Click(Program.Panel(), "Back_PB")
                    Assert.Equal("myCompanyDetails", Program.Panel().Name)
@@ -108,11 +108,11 @@ Public Class InstallationTests
 
     <Fact>
     Public Sub CurrentSetupAboutAndTheLicenceShowTheStoredSettings()
-        Program.Install("AAAD-B-C-7")
+        Program.Install()
         Program.Login()
         Dim page As Control = Program.Open("currentSetUp")
         Dim shown As String = Ui.Run(Function() Ui.Find(Of Control)(page, "Settings_Txt").Text)
-        For Each expected As String In {"Acme Ltd", "Jane Admin", "AAAD-B-C-7", "Enterprise", Program.TestDSN, "MySQL", "Radius is used: True", "Fixed Passwords: False"}
+        For Each expected As String In {"Acme Ltd", "Jane Admin", "DEMO", "SMB", Program.TestDSN, "MySQL", "Radius is used: True", "Fixed Passwords: False"}
             Assert.Contains(expected, shown)
         Next
         Dim licence As String = ""

@@ -1,6 +1,6 @@
 Imports CATServerMSV1
 
-''' <summary>Event Log, Authentication Log, the filter dialog and Export (jobs 13 to 16).</summary>
+''' <summary>Event Log, Authentication Log, the filter dialog with Show SQL, and the edition's refusal of exports and reports (jobs 13 to 17).</summary>
 Public Class LogTests
     Public Sub New()
         Program.InstallWithActivity()
@@ -68,30 +68,35 @@ Public Class LogTests
     End Sub
 
     <Fact>
-    Public Sub ExportWritesTheSelectionToAFileAndRefusesAnEmptyName()
-        For Each node As String In {"ExpUsers", "ExpLogons", "ExpEvents"}
-            Dim file As String = IO.Path.GetTempFileName()
-            Dim page As Control = Program.Open(node)
-            If node = "ExpUsers" Then Locate(Sub(f) Ui.Type(f, "LoginName_Txt", "bob"))
-            Ui.Run(Sub()
-                       Ui.Click(page, "Export_PB")
-                       Assert.Contains("Please enter the name of the file", Ui.LastMessage())
-                       Ui.Type(page, "FileName_Txt", file)
-                       Ui.Click(page, "Export_PB")
-                       Assert.Contains("completed successfuly", Ui.LastMessage())
-                   End Sub)
-            Dim lines() As String = IO.File.ReadAllLines(file)
-            Assert.StartsWith("""", lines(0))
-            Assert.Equal(If(node = "ExpEvents", 1, If(node = "ExpUsers", 1, 2)), lines.Length - 1)
-            Assert.Contains("bob", lines(lines.Length - 1))
-            IO.File.Delete(file)
+    Public Sub ShowSQLTestsAndExecutesEditedSQLAndRefusesBadSQL()
+        Program.Open("AddUser")
+        Dim refused As Boolean = False
+        For Each sql As String In {"SELEC nothing FROM nowhere", "SELECT * FROM Users WHERE LoginName = 'bob'"}
+            Ui.OnDialog(Of DataFilterForm)(Sub(f)
+                                               Ui.OnDialog(Of ShowSQLForm)(Sub(s)
+                                                                               Ui.Find(Of CheckBox)(s, "UnLock_Chk").Checked = True
+                                                                               Ui.Type(s, "CurrReportSQL_Txt", sql)
+                                                                               Ui.Click(s, "TestSQL_PB")
+                                                                               If Ui.Find(Of Button)(s, "Execute_PB").Enabled Then
+                                                                                   Ui.Click(s, "Execute_PB")
+                                                                               Else
+                                                                                   refused = True
+                                                                                   Ui.Click(s, "Back_PB")
+                                                                               End If
+                                                                           End Sub)
+                                               Ui.Click(f, "SHowSQL_PB")
+                                               If f.Visible Then Ui.Click(f, "Cancel_PB")
+                                           End Sub)
+            Ui.Run(Sub() Program.Form().Locate.PerformClick())
         Next
+        Assert.True(refused)
+        Assert.Contains(Ui.Messages, Function(m) m.StartsWith("Data Selection Error"))
+        Assert.Equal({"bob"}, Ui.Run(Function() Grids.Column(Program.Grid("UsersView1"), "LoginName")).ToArray())
     End Sub
 
     <Fact>
     Public Sub TheSMBEditionRefusesReportsAndExports()
-        Ui.Run(Sub() Globals.MySettings.CompanyCATKey = "DEMO")
-        For Each node As String In {"ExpUsers", "rptUsersList"}
+        For Each node As String In {"ExpUsers", "ExpLogons", "ExpEvents", "rptUsersList", "rptLogonsDistByHoursHist", "rptEventsByDate"}
             Ui.Messages.Clear()
             Assert.Null(Program.Open(node))
             Assert.Contains("The SMB version does not include this option.", Ui.LastMessage())

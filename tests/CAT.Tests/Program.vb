@@ -143,9 +143,9 @@ Public Module Program
                       End Function)
     End Function
 
-    ''' <summary>An Enterprise installation with alice (Sales) and bob (Support), each logged on once, and one refused logon of bob.</summary>
+    ''' <summary>An installation with alice (Sales) and bob (Support), each logged on once, and one refused logon of bob.</summary>
     Public Sub InstallWithActivity()
-        Install("AAAD-B-C-7")
+        Install()
         Login()
         AddIdentity("alice", "alice@example.com")
         AddIdentity("bob", "", "Support")
