@@ -1,13 +1,31 @@
 #!/usr/bin/env bash
 # Builds everything and runs the tests on an X server of their own (Xvfb), with a settings
 # registry of their own and the test database behind the DSN cattest (see setup.sh).
-set -euo pipefail
+set -uo pipefail
 cd "$(dirname "$0")/.."
-dotnet build CAT.sln -nologo -v:q
+dotnet build CAT.sln -nologo -v:q || exit 1
 work=$(mktemp -d)
-Xvfb -displayfd 3 -screen 0 1280x1024x24 -nolisten tcp 3>"$work/display" 2>/dev/null &
-xvfb=$!
-trap 'kill $xvfb; rm -rf "$work"' EXIT
-for _ in $(seq 100); do [ -s "$work/display" ] && break; sleep 0.1; done
-export DISPLAY=:$(cat "$work/display") MONO_IOMAP=all MONO_REGISTRY_PATH=$work/registry
-mono bin/xunit.console.exe bin/CAT.Tests.dll -noappdomain -noshadow
+trap 'rm -rf "$work"' EXIT
+
+run_tests() {
+    rm -rf "$work"/*
+    Xvfb -displayfd 3 -screen 0 1280x1024x24 -nolisten tcp 3>"$work/display" 2>/dev/null &
+    local xvfb=$!
+    for _ in $(seq 100); do [ -s "$work/display" ] && break; sleep 0.1; done
+    DISPLAY=:$(cat "$work/display") MONO_IOMAP=all MONO_REGISTRY_PATH=$work/registry \
+        mono bin/xunit.console.exe bin/CAT.Tests.dll -noappdomain -noshadow 2>&1 | tee "$work/out"
+    local status=${PIPESTATUS[0]}
+    kill $xvfb
+    wait $xvfb 2>/dev/null
+    return $status
+}
+
+run_tests
+status=$?
+# Now and then the X server refuses the very first connection; that run is made again, once.
+if grep -q "Could not open display" "$work/out"; then
+    echo "The X server refused the connection; running the tests again."
+    run_tests
+    status=$?
+fi
+exit $status

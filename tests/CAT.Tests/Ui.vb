@@ -62,6 +62,16 @@ Public Module Ui
         thread.IsBackground = True
         thread.Start()
         ready.WaitOne()
+        ' At the end of the run the forms are closed and the loop ends, before the runner exits.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                            host.Invoke(New MethodInvoker(Sub()
+                                                                                              For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                                                                                  f.Dispose()
+                                                                                              Next
+                                                                                              Application.ExitThread()
+                                                                                          End Sub))
+                                                            thread.Join(5000)
+                                                        End Sub
     End Sub
 
     Public Sub Answer(ByVal ParamArray results() As DialogResult)
