@@ -14,18 +14,16 @@ run_tests() {
     for _ in $(seq 100); do [ -s "$work/display" ] && break; sleep 0.1; done
     DISPLAY=:$(cat "$work/display") MONO_IOMAP=all MONO_REGISTRY_PATH=$work/registry \
         mono bin/xunit.console.exe bin/CAT.Tests.dll -noappdomain -noshadow 2>&1 | tee "$work/out"
-    local status=${PIPESTATUS[0]}
     kill $xvfb
     wait $xvfb 2>/dev/null
-    return $status
 }
 
 run_tests
-status=$?
 # Now and then the X server refuses the very first connection; that run is made again, once.
 if grep -q "Could not open display" "$work/out"; then
     echo "The X server refused the connection; running the tests again."
     run_tests
-    status=$?
 fi
-exit $status
+# The result is the runner's summary: Mono may still fail in finalizers after it is printed.
+summary=$(grep -E "Total: [0-9]+, Errors: 0, Failed: 0," "$work/out")
+[ -n "$summary" ]
