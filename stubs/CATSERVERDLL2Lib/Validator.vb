@@ -32,7 +32,6 @@ End Enum
 
 ''' <summary>An identity as GetUser hands it out.</summary>
 Public Class User
-    Public LoginName As String
     Public SecretData As String
     Public OTP As String
 End Class
@@ -40,7 +39,6 @@ End Class
 ''' <summary>An administration session that OpenAdminSession opened.</summary>
 Public Class AdminSession
     Public AdminID As String
-    Public UserID As Integer
 End Class
 
 Public Class Validator
@@ -97,7 +95,7 @@ Public Class Validator
     Public Function GetUser(ByVal LoginName As String, ByRef User As Object) As Integer
         Dim row As DataRow = FindUser(LoginName)
         If row Is Nothing Then Return ReturnCodes.RC_USER_NOT_FOUND
-        User = New User With {.LoginName = LoginName, .SecretData = row("Random") & "", _
+        User = New User With {.SecretData = row("Random") & "", _
                               .OTP = ComputeOTP(row("Random") & "", CurrentWindow())}
         Return ReturnCodes.RC_SUCCESS
     End Function
@@ -107,7 +105,7 @@ Public Class Validator
         Dim rc As Integer = CheckIdentity(row, Password, OTP, Nothing)
         If rc <> ReturnCodes.RC_SUCCESS Then Return rc
         If Not IsTrue(row("Administrator")) Then Return ReturnCodes.RC_NOT_ADMINISTRATOR
-        Dim opened As New AdminSession With {.AdminID = AdminID, .UserID = row("UserID")}
+        Dim opened As New AdminSession With {.AdminID = AdminID}
         sessions.Add(opened)
         Session = opened
         Return ReturnCodes.RC_SUCCESS
