@@ -150,7 +150,7 @@ Public Class DataFilterForm
         lcNew.Name = fldName & "_Lbl"
         lcNew.Top = lcRowY
         lcNew.Left = Col1X
-        lcNew.Size = New Size(90, 13)
+        lcNew.Size = New Size(90, 15)
         lcNew.Tag = fldTag
         lcNew.Text = fldName
     End Sub
@@ -211,7 +211,7 @@ Public Class DataFilterForm
         newLabel.Name = fldName & "_Lbl1"
         newLabel.Top = lcRowY
         newLabel.Left = Col2X + newTextBox.Size.Width + 10
-        newLabel.Size = New Size(20, 13)
+        newLabel.Size = New Size(20, 15)
         newLabel.Text = "To:"
 
         newTextBox1 = New TextBox
@@ -246,7 +246,7 @@ Public Class DataFilterForm
         newLabel.Name = fldName & "_Lbl1"
         newLabel.Top = lcRowY
         newLabel.Left = Col2X + newDate.Size.Width + 10
-        newLabel.Size = New Size(20, 13)
+        newLabel.Size = New Size(20, 15)
         newLabel.Text = "To:"
 
         newDate1 = New DateTimePicker
@@ -361,9 +361,8 @@ Public Class DataFilterForm
     End Sub
 
     Private Sub PraseSQL()
-        ' The base SQL is upper-cased here, so every part taken from cSelect comes out in upper
-        ' case. Entered values keep their own case.
-        Dim cSelect As String = UCase(BaseSelection)
+        ' The select list keeps its case, so the grid's columns keep their names after a Locate.
+        Dim cSelect As String = BaseSelection
         Dim cSort As String = ""
         Dim cWhere As String = ""
         Dim NewWhere As String = ""
@@ -423,7 +422,7 @@ Public Class DataFilterForm
                             End If
 
                             'Switch the time if it is not in order
-                            If Val(lcToValue) < Val(lcFromValue) Then
+                            If lcToValue <> "" And Val(lcToValue) < Val(lcFromValue) Then
                                 Dim lcABC As String = lcFromValue
                                 lcFromValue = lcToValue
                                 lcToValue = lcABC

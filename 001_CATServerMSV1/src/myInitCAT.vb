@@ -15,8 +15,9 @@ Public Class myInitCAT
         MySettings.UsingFixedPW = UsingFixedPW_Ck.Checked
         Radius = UsingRadius_Ck.Checked
         UsingFixedPW = UsingFixedPW_Ck.Checked
-        ' The DSN chosen in the previous step; MainForm_Load hands it on only on a later start.
+        ' The DSN and key chosen in the previous steps; MainForm_Load hands them on only on a later start.
         SCV.DSN = DefDSN
+        SCV.RegKey = MySettings.CompanyCATKey
         Try
             TheReturnCode = SCV.Initialize(AdminID, AdminPW)
         Catch ex As Exception

@@ -182,7 +182,7 @@ Public Class Validator
             hash = hmac.ComputeHash(counter)
         End Using
         Dim offset As Integer = hash(hash.Length - 1) And &HF
-        Dim code As Integer = ((hash(offset) And &H7F) << 24) Or (hash(offset + 1) << 16) Or (hash(offset + 2) << 8) Or hash(offset + 3)
+        Dim code As Integer = ((hash(offset) And &H7F) << 24) Or (CInt(hash(offset + 1)) << 16) Or (CInt(hash(offset + 2)) << 8) Or hash(offset + 3)
         Return (code Mod 1000000).ToString("000000")
     End Function
 

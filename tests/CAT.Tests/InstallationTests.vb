@@ -8,7 +8,7 @@ Public Class InstallationTests
         Assert.Contains(Ui.Messages, Function(m) m.Contains("DSN was successfuly tested."))
         Assert.Equal("myAddUsers", Ui.Run(Function() Program.Panel().Name))
         Assert.Equal(1L, CLng(Program.Scalar("SELECT COUNT(*) FROM Users WHERE LoginName = 'root' AND Administrator = 1")))
-        Assert.Equal(1L, CLng(Program.Scalar("SELECT COUNT(*) FROM Server")))
+        Assert.Equal(1L, CLng(Program.Scalar("SELECT COUNT(*) FROM Server WHERE RegKey = 'DEMO'")))
 
         Program.Login()
         Assert.Equal("myAddUsers", Ui.Run(Function() Program.Panel().Name))

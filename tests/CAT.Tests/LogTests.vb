@@ -14,18 +14,39 @@ Public Class LogTests
         Ui.Run(Sub() Program.Form().Locate.PerformClick())
     End Sub
 
+    ''' <summary>Whether a label draws any dark pixel, as a user sees its text.</summary>
+    Private Shared Function ShowsText(ByVal label As Label) As Boolean
+        Using shot As New Drawing.Bitmap(label.Width, label.Height)
+            label.DrawToBitmap(shot, New Drawing.Rectangle(0, 0, label.Width, label.Height))
+            Return Enumerable.Range(0, shot.Width * shot.Height).Any(Function(i) shot.GetPixel(i Mod shot.Width, i \ shot.Width).GetBrightness() < 0.4)
+        End Using
+    End Function
+
     <Fact>
     Public Sub EventLogListsLocatesByNumberRangeAndResets()
+        Program.Verify("alice", Function(otp) If(otp = "000000", "111111", "000000"))
         Program.Open("eventsLog")
-        Assert.Equal({"bob"}, Ui.Run(Function() Grids.Column(Program.Grid("LogView1"), "LoginName")).ToArray())
-        Assert.Contains("RC_OTP_USED", Ui.Run(Function() Grids.Column(Program.Grid("LogView1"), "Description"))(0))
+        Assert.Equal({"alice", "bob"}, Ui.Run(Function() Grids.Column(Program.Grid("LogView1"), "LoginName")).OrderBy(Function(n) n).ToArray())
+        Assert.Contains(Ui.Run(Function() Grids.Column(Program.Grid("LogView1"), "Description")), Function(d) d.Contains("RC_OTP_USED"))
+        Dim blank As New List(Of String)
         Locate(Sub(f)
+                   blank.AddRange(f.Controls.OfType(Of Label)().Where(Function(l) Not ShowsText(l)).Select(Function(l) l.Name))
                    Ui.Type(f, "EventID_Txt", "1")
                    Ui.Type(f, "EventID_Txt1", "3")
                End Sub)
-        Assert.Equal(0, Ui.Run(Function() Program.Grid("LogView1").Rows.Count))
+        Assert.Empty(blank)
+        Assert.Equal({"alice"}, Ui.Run(Function() Grids.Column(Program.Grid("LogView1"), "LoginName")).ToArray())
+        ' A single number, then a range given backwards.
+        For Each range As String() In {New String() {"4", ""}, New String() {"", "4"}, New String() {"5", "3"}}
+            Ui.Run(Sub() Program.Form().ResetSelection.PerformClick())
+            Locate(Sub(f)
+                       Ui.Type(f, "EventID_Txt", range(0))
+                       Ui.Type(f, "EventID_Txt1", range(1))
+                   End Sub)
+            Assert.Equal(If(range(0) = "5", {"alice", "bob"}, {"bob"}), Ui.Run(Function() Grids.Column(Program.Grid("LogView1"), "LoginName")).OrderBy(Function(n) n).ToArray())
+        Next
         Ui.Run(Sub() Program.Form().ResetSelection.PerformClick())
-        Assert.Equal(1, Ui.Run(Function() Program.Grid("LogView1").Rows.Count))
+        Assert.Equal(2, Ui.Run(Function() Program.Grid("LogView1").Rows.Count))
     End Sub
 
     <Fact>
