@@ -6,14 +6,6 @@ Public Class LogTests
         Program.InstallWithActivity()
     End Sub
 
-    Private Sub Locate(ByVal fill As Action(Of DataFilterForm))
-        Ui.OnDialog(Of DataFilterForm)(Sub(f)
-                                           fill(f)
-                                           Ui.Click(f, "Execute_PB")
-                                       End Sub)
-        Ui.Run(Sub() Program.Form().Locate.PerformClick())
-    End Sub
-
     ''' <summary>Whether a label draws any dark pixel, as a user sees its text.</summary>
     Private Shared Function ShowsText(ByVal label As Label) As Boolean
         Using shot As New Drawing.Bitmap(label.Width, label.Height)
@@ -29,20 +21,20 @@ Public Class LogTests
         Assert.Equal({"alice", "bob"}, Ui.Run(Function() Grids.Column(Program.Grid("LogView1"), "LoginName")).OrderBy(Function(n) n).ToArray())
         Assert.Contains(Ui.Run(Function() Grids.Column(Program.Grid("LogView1"), "Description")), Function(d) d.Contains("RC_OTP_USED"))
         Dim blank As New List(Of String)
-        Locate(Sub(f)
-                   blank.AddRange(f.Controls.OfType(Of Label)().Where(Function(l) Not ShowsText(l)).Select(Function(l) l.Name))
-                   Ui.Type(f, "EventID_Txt", "1")
-                   Ui.Type(f, "EventID_Txt1", "3")
-               End Sub)
+        Program.Locate(Sub(f)
+                           blank.AddRange(f.Controls.OfType(Of Label)().Where(Function(l) Not ShowsText(l)).Select(Function(l) l.Name))
+                           Ui.Type(f, "EventID_Txt", "1")
+                           Ui.Type(f, "EventID_Txt1", "3")
+                       End Sub)
         Assert.Empty(blank)
         Assert.Equal({"alice"}, Ui.Run(Function() Grids.Column(Program.Grid("LogView1"), "LoginName")).ToArray())
         ' A single number, then a range given backwards.
         For Each range As String() In {New String() {"4", ""}, New String() {"", "4"}, New String() {"5", "3"}}
             Ui.Run(Sub() Program.Form().ResetSelection.PerformClick())
-            Locate(Sub(f)
-                       Ui.Type(f, "EventID_Txt", range(0))
-                       Ui.Type(f, "EventID_Txt1", range(1))
-                   End Sub)
+            Program.Locate(Sub(f)
+                               Ui.Type(f, "EventID_Txt", range(0))
+                               Ui.Type(f, "EventID_Txt1", range(1))
+                           End Sub)
             Assert.Equal(If(range(0) = "5", {"alice", "bob"}, {"bob"}), Ui.Run(Function() Grids.Column(Program.Grid("LogView1"), "LoginName")).OrderBy(Function(n) n).ToArray())
         Next
         Ui.Run(Sub() Program.Form().ResetSelection.PerformClick())
@@ -53,17 +45,17 @@ Public Class LogTests
     Public Sub AuthenticationLogLocatesByTextAndDateRange()
         Program.Open("logonsLog")
         Assert.Equal({"alice", "bob"}, Ui.Run(Function() Grids.Column(Program.Grid("LogView1"), "LoginName")).OrderBy(Function(n) n).ToArray())
-        Locate(Sub(f) Ui.Type(f, "LoginName_Txt", "ali"))
+        Program.Locate(Sub(f) Ui.Type(f, "LoginName_Txt", "ali"))
         Assert.Equal({"alice"}, Ui.Run(Function() Grids.Column(Program.Grid("LogView1"), "LoginName")).ToArray())
         Ui.Run(Sub() Program.Form().ResetSelection.PerformClick())
         ' From today to tomorrow, then a range that ends a month ago.
         For Each range As Date() In {New Date() {Today, Today.AddDays(1)}, New Date() {Today.AddYears(-1), Today.AddMonths(-1)}}
-            Locate(Sub(f)
-                       Dim fromDate As DateTimePicker = Ui.Find(Of DateTimePicker)(f, "Date_Dt")
-                       Dim toDate As DateTimePicker = Ui.Find(Of DateTimePicker)(f, "Date_Dt1")
-                       fromDate.Value = range(0) : fromDate.Checked = True
-                       toDate.Value = range(1) : toDate.Checked = True
-                   End Sub)
+            Program.Locate(Sub(f)
+                               Dim fromDate As DateTimePicker = Ui.Find(Of DateTimePicker)(f, "Date_Dt")
+                               Dim toDate As DateTimePicker = Ui.Find(Of DateTimePicker)(f, "Date_Dt1")
+                               fromDate.Value = range(0) : fromDate.Checked = True
+                               toDate.Value = range(1) : toDate.Checked = True
+                           End Sub)
             Assert.Equal(If(range(1) > Today, 2, 0), Ui.Run(Function() Program.Grid("LogView1").Rows.Count))
             Ui.Run(Sub() Program.Form().ResetSelection.PerformClick())
         Next
@@ -74,17 +66,17 @@ Public Class LogTests
         Program.Query("UPDATE Users SET CellularType = 'Nokia' WHERE LoginName = 'bob'")
         Program.Query("UPDATE Users SET Enabled = 0 WHERE LoginName = 'alice'")
         Program.Open("AddUser")
-        Locate(Sub(f) Ui.Find(Of ComboBox)(f, "Enabled_PD").Text = "False")
+        Program.Locate(Sub(f) Ui.Find(Of ComboBox)(f, "Enabled_PD").Text = "False")
         Assert.Equal({"alice"}, Ui.Run(Function() Grids.Column(Program.Grid("UsersView1"), "LoginName")).ToArray())
         Ui.Run(Sub() Program.Form().ResetSelection.PerformClick())
-        Locate(Sub(f) Ui.Find(Of ComboBox)(f, "CellularType_PD").Text = "Nokia")
+        Program.Locate(Sub(f) Ui.Find(Of ComboBox)(f, "CellularType_PD").Text = "Nokia")
         Assert.Equal({"bob"}, Ui.Run(Function() Grids.Column(Program.Grid("UsersView1"), "LoginName")).ToArray())
         Ui.Run(Sub() Program.Form().ResetSelection.PerformClick())
-        Locate(Sub(f)
-                   Dim units As ListBox = Ui.Find(Of ListBox)(f, "OrgUnit_Lst")
-                   units.SetSelected(units.Items.IndexOf("Sales"), True)
-                   units.SetSelected(units.Items.IndexOf("Support"), True)
-               End Sub)
+        Program.Locate(Sub(f)
+                           Dim units As ListBox = Ui.Find(Of ListBox)(f, "OrgUnit_Lst")
+                           units.SetSelected(units.Items.IndexOf("Sales"), True)
+                           units.SetSelected(units.Items.IndexOf("Support"), True)
+                       End Sub)
         Assert.Equal(2, Ui.Run(Function() Program.Grid("UsersView1").Rows.Count))
     End Sub
 

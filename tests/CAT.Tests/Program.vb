@@ -143,6 +143,15 @@ Public Module Program
                       End Function)
     End Function
 
+    ''' <summary>Locate on the open screen: the filter dialog is filled and its OK pressed.</summary>
+    Public Sub Locate(ByVal fill As Action(Of DataFilterForm))
+        Ui.OnDialog(Of DataFilterForm)(Sub(f)
+                                           fill(f)
+                                           Ui.Click(f, "Execute_PB")
+                                       End Sub)
+        Ui.Run(Sub() Form().Locate.PerformClick())
+    End Sub
+
     ''' <summary>An installation with alice (Sales) and bob (Support), each logged on once, and one refused logon of bob.</summary>
     Public Sub InstallWithActivity()
         Install()
