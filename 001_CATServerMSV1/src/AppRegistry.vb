@@ -14,8 +14,8 @@ Public Class AppRegistry
     Dim my_CompanyCATKey As String
 
     ''' <summary>
-    ''' These initial values are replaced in New by whatever GetKey returns, including Nothing for
-    ''' an absent value.
+    ''' These initial values are replaced in New by the stored values; RadiusPATH, RadiusMode and
+    ''' FirstTime keep theirs while nothing is stored.
     ''' </summary>
     Dim my_DBType As Integer = 0
     Dim my_UsingRadius As Boolean = False
@@ -243,6 +243,7 @@ Public Class AppRegistry
             Dim regKey As RegistryKey
             regKey = Registry.LocalMachine.CreateSubKey("Software\SyvaVex\Settings", RegistryKeyPermissionCheck.Default)
             regKey.SetValue(SKey, Value)
+            regKey.Close()
         Catch ex As System.Exception
             Debug.Print("Save to Registery key: " + SKey + " Problem : " + ex.Message)
             Globals.AddToLog("Save to Registery key: " + SKey + " Problem : " + ex.Message, "DEBUG")
@@ -264,8 +265,8 @@ Public Class AppRegistry
         Return Ret
     End Function
     ''' <summary>
-    ''' GetValue returns Nothing for a missing value, so DefVal survives only when reading throws.
-    ''' Reading also creates the settings key if it is absent.
+    ''' A missing value, or a failed read, gives DefVal. Reading also creates the settings key if it
+    ''' is absent.
     ''' </summary>
     Private Function GetKey(ByVal SKey As String, Optional ByVal DefVal As String = "") As String
         my_Error = ""
@@ -274,7 +275,8 @@ Public Class AppRegistry
         Try
             Dim regKey As RegistryKey
             regKey = Registry.LocalMachine.CreateSubKey("Software\SyvaVex\Settings", RegistryKeyPermissionCheck.Default)
-            Value = regKey.GetValue(SKey)
+            Value = regKey.GetValue(SKey, DefVal)
+            regKey.Close()
         Catch ex As System.Exception
             Debug.Print("Get Registery key: " + SKey + " Problem : " + ex.Message)
             Globals.AddToLog("Get Registery key: " + SKey + " Problem : " + ex.Message, "DEBUG")
@@ -301,9 +303,9 @@ Public Class AppRegistry
         my_UsingRadius = CovBoolean(GetKey("UsingRadius"))
 
         my_UsingFixedPW = CovBoolean(GetKey("UsingFixedPW"))
-        my_RadiusPATH = GetKey("RadiusPATH")
+        my_RadiusPATH = GetKey("RadiusPATH", my_RadiusPATH)
         my_RadiusLastSS = GetKey("RadiusLastSS")
-        my_FirstTime = CovBoolean(GetKey("FirstTime"))
+        my_FirstTime = CovBoolean(GetKey("FirstTime", my_FirstTime.ToString))
 
         ' InstallationDate is saved with Date.ToString in the current culture. If the text does
         ' not parse as a date, the field keeps the Date default.
@@ -314,7 +316,7 @@ Public Class AppRegistry
         my_RadiusAutoStart = CovBoolean(GetKey("RadiusAutoStart"))
         my_AppAutoStart = CovBoolean(GetKey("AppAutoStart"))
 
-        my_RadiusMode = GetKey("RadiusMode")
+        my_RadiusMode = GetKey("RadiusMode", my_RadiusMode)
 
         ' SystemType is read as stored, not recomputed from the key. SetSystemType runs only from
         ' the CompanyCATKey setter.

@@ -361,8 +361,9 @@ Public Class DataFilterForm
     End Sub
 
     Private Sub PraseSQL()
-        ' The select list keeps its case, so the grid's columns keep their names after a Locate.
-        Dim cSelect As String = BaseSelection
+        ' The whole report SQL is parsed, so its WHERE and ORDER BY parts are kept. The select list
+        ' keeps its case, so the grid's columns keep their names after a Locate.
+        Dim cSelect As String = CurrReportSQL
         Dim cSort As String = ""
         Dim cWhere As String = ""
         Dim NewWhere As String = ""
@@ -376,8 +377,8 @@ Public Class DataFilterForm
         CurrReportFomatedSelection = ""
 
         'Get the SQL Parts to modifed aloc
-        Dim WherePart As Integer = InStr(cSelect, "ORDER BY")
-        Dim SortPart As Integer = InStr(cSelect, "WHERE")
+        Dim WherePart As Integer = InStr(UCase(cSelect), "ORDER BY")
+        Dim SortPart As Integer = InStr(UCase(cSelect), "WHERE")
         If WherePart > 0 Then 'get the Sort part
             cSort = Mid(cSelect, WherePart)
             cSelect = Trim(Mid(cSelect, 1, WherePart - 1))
@@ -480,15 +481,14 @@ Public Class DataFilterForm
                                     lcToDate = lcABC
                                 End If
                             End If
+                            ' A lone To date is used as the From date, as a lone To number is.
                             If lcToDate.Checked And Not lcFromDate.Checked Then 'Switch the time
-                                If lcToDate.Value < lcFromDate.Value Then
-                                    Dim lcABC As DateTimePicker
-                                    lcABC = lcFromDate
-                                    lcFromDate = lcToDate
-                                    lcToDate = lcABC
-                                    lcFromDate.Checked = True
-                                    lcToDate.Checked = False
-                                End If
+                                Dim lcABC As DateTimePicker
+                                lcABC = lcFromDate
+                                lcFromDate = lcToDate
+                                lcToDate = lcABC
+                                lcFromDate.Checked = True
+                                lcToDate.Checked = False
                             End If
 
                             If cWhere = "" Then
@@ -574,7 +574,7 @@ Public Class DataFilterForm
                                 If TmpValue <> "" And Not TmpValue = "All" Then
                                     If CurrList = "" Then
                                         CurrList = "(" & TmpField
-                                        CurrReportFomatedSelection = TmpField
+                                        CurrReportFomatedSelection = CurrReportFomatedSelection & IIf(CurrReportFomatedSelection = "", "", vbCrLf) & TmpField
                                     Else
                                         CurrList = CurrList & " OR (" & TmpField
                                         CurrReportFomatedSelection = CurrReportFomatedSelection & vbCrLf & TmpField

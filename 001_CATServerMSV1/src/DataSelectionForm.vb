@@ -37,13 +37,13 @@ Public Class DataSelectionForm
                 SelType = ProductDataReader.GetFieldType(ct).ToString
                 values(0) = SelName
                 Select Case SelType
-                    Case "System.Int32"
+                    Case "System.Int32", "System.Int64", "System.Decimal", "System.Double", "System.Single"
                         values(1) = "Between"
                     Case "System.String"
                         values(1) = "Contains"
                     Case "System.DateTime"
                         values(1) = "From/To"
-                    Case "System.Boolean"
+                    Case "System.Boolean", "System.Int16"
                         values(1) = "True/False"
                 End Select
                 SelDT.Rows.Add(values)
@@ -84,9 +84,9 @@ Public Class DataSelectionForm
         Dim ValType As Object
         Dim Literal1, Literal2 As String
         Dim Pos1, Pos2 As Integer
-        ' The query is upper-cased so InStr finds the ORDER BY and WHERE keywords whatever their
-        ' case in the report SQL.
-        BaseSQL = UCase(CurrReportSQL)
+        ' InStr looks in an upper-cased copy, so it finds the ORDER BY and WHERE keywords whatever
+        ' their case, while the report SQL and its literals keep theirs.
+        BaseSQL = CurrReportSQL
         OrderByStr = ""
         WhereStr = ""
         WhereList = ""
@@ -94,8 +94,8 @@ Public Class DataSelectionForm
         ' terminator.
         BaseSQL = Replace(BaseSQL, ";", "")
         CurrReportFomatedSelection = ""
-        Pos1 = InStr(BaseSQL, "ORDER BY")
-        Pos2 = InStr(BaseSQL, "WHERE")
+        Pos1 = InStr(UCase(BaseSQL), "ORDER BY")
+        Pos2 = InStr(UCase(BaseSQL), "WHERE")
         ' ORDER BY is split off before WHERE so that the WHERE text taken below ends at the end of
         ' the conditions rather than running on into the sort clause.
         If Pos1 > 0 Then

@@ -173,14 +173,15 @@ Module Globals
                               ByVal RetVal As Short) As Boolean
         Dim i As Integer
         Dim NativeError As Long
-        Dim ODBCMsg As String = ""
+        Dim ODBCMsg As String = Space(6)
         Dim strMessageText As String
         Dim RC As Short
         strMessageText = Space(128)
         RC = RetVal
         ' Diagnostics are read from the first record of the environment handle (handle type 1)
         ' into a 128-character buffer. The exception is thrown only when that read succeeds. If
-        ' the read fails, the caller goes on without an exception.
+        ' the read fails, the caller goes on without an exception. A success with information only
+        ' prints its message to the debug output.
         If RC <> SQL_SUCCESS And RC <> SQL_SUCCESS_WITH_INFO Then
             RC = SQLGetDiagRec(1, Env, 1, ODBCMsg, NativeError, _
                                strMessageText, strMessageText.Length, i)
@@ -192,7 +193,7 @@ Module Globals
             RC = SQLGetDiagRec(1, Env, 1, ODBCMsg, NativeError, _
                                strMessageText, strMessageText.Length, i)
             If RC = SQL_SUCCESS Then
-                Throw New Exception(strMessageText)
+                Debug.Print(strMessageText)
             End If
         End If
     End Function
@@ -230,17 +231,17 @@ Module Globals
             Dim key As RegistryKey
             key = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             ' Any failure here is ignored so the reset still reports success. This includes a
-            ' missing Run key or missing values. If CATMonitor is not found, the second value is
-            ' not deleted.
+            ' missing Run key. A missing value is skipped, so the other one is still deleted.
             Try
-                key.DeleteValue("CATMonitor")
-                key.DeleteValue(Application.ProductName)
+                key.DeleteValue("CATMonitor", False)
+                key.DeleteValue(Application.ProductName, False)
             Catch ex As Exception
             End Try
             MsgBox("The system has been successfuly reset. It will now close itself. Please start it again", _
                     vbInformation, "Successful Reset")
             AddToLog("The system has been successfuly reset. ", "DEBUG")
         Catch ex As Exception
+            adoConnection.Close()
             MsgBox("Error occured while reseting. " & ex.Message, _
                     vbExclamation, "Reset Error")
             AddToLog("Error occured while reseting. " & ex.Message, "DEBUG")
@@ -283,16 +284,16 @@ Module Globals
                 Exit Function
             End If
         Catch ex As Exception
-            ' Exceptions are only written to debug output, and the function returns False without
-            ' a message box.
+            ' Exceptions are shown like the return codes above, and the function returns False.
             Debug.Print(ex.Message)
+            MsgBox("Had a problem starting admis session: " & ex.Message, vbCritical, "Session Error")
             Exit Function
         End Try
         StartAdminSession = True
     End Function
     Public Function SaveTextToFile(ByVal strData As String, _
                                ByVal FullPath As String, _
-                               Optional ByVal ErrInfo As String = "") As Boolean
+                               Optional ByRef ErrInfo As String = "") As Boolean
         'Stores Text to a file
         Dim bAns As Boolean = False
         Dim objReader As IO.StreamWriter
@@ -315,11 +316,11 @@ Module Globals
         ' When the tool runs from the bin\Debug output folder, the log goes to the project folder
         ' instead.
         strPath = Replace(strPath, "\bin\Debug", "")
-        If Not System.IO.File.Exists(strPath) Then
-            System.IO.File.Create(strPath).Close()
-        End If
-        Dim objWriter As System.IO.StreamWriter
         Try
+            If Not System.IO.File.Exists(strPath) Then
+                System.IO.File.Create(strPath).Close()
+            End If
+            Dim objWriter As System.IO.StreamWriter
             objWriter = System.IO.File.AppendText(strPath)
             ' Messages with no mode are always written. Messages with any mode, such as "DEBUG",
             ' are written only when DebugMode is non-empty.
@@ -367,6 +368,7 @@ Module Globals
             Next
             AddToLog("RefreshDataGrid - " & DBG.Name & " - " & SQL & " done.", "DEBUG")
         Catch ex As Exception
+            adoConnection.Close()
             MsgBox("Error in Refresh: " & ex.Message)
             AddToLog("Error in RefreshDataGrid - " & DBG.Name & " - " & SQL & _
                      "  Error: " & ex.Message, "DEBUG")
@@ -432,13 +434,13 @@ Module Globals
                         Case "System.Int32", "System.Int16"
                             Line = Line & FldVal & ","
                         Case "System.String"
-                            Line = Line & Dl & FldVal & Dl & ","
+                            Line = Line & Dl & Replace(FldVal, Dl, Dl & Dl) & Dl & ","
                         Case "System.DateTime"
                             Line = Line & Dl & FldVal & Dl & ","
                         Case "System.Boolean"
                             Line = Line & FldVal & ","
                         Case Else
-                            Line = Line & Dl & FldVal & Dl & ","
+                            Line = Line & Dl & Replace(FldVal, Dl, Dl & Dl) & Dl & ","
                     End Select
 
                 Next
@@ -552,6 +554,7 @@ Module Globals
             Dim Reg As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\SyvaVex\" & UCase(tab), RegistryKeyPermissionCheck.Default)
             ' A missing or non-positive stored value leaves DefVal in place.
             If Reg.GetValue(UCase(col)) > 0 Then GetWidth = CInt(Reg.GetValue(UCase(col)))
+            Reg.Close()
         Catch ex As Exception
             Debug.Print("Get Registery width tab: " & tab & " " & UCase(col) & " Problem : " & ex.Message)
             AddToLog("Get Registery width tab: " & tab & " " & UCase(col) & " Problem : " & ex.Message, "DEBUG")

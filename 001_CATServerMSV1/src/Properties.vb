@@ -21,8 +21,9 @@ Public Class Properties
                     clientEntry = New Client
                     clientEntry.Address = line.Substring(7, line.LastIndexOf(" ") - 7)
                     line = sr.ReadLine.Trim
-                    ' The closing brace must stand alone on its line after trimming.
-                    Do Until line = "}"
+                    ' The closing brace must stand alone on its line after trimming and after any
+                    ' inline comment is cut off.
+                    Do Until line.Split("#"c)(0).Trim = "}"
                         ' Strips an inline "#" comment before the key is matched, so a commented
                         ' value is not picked up.
                         If line.IndexOf("#") >= 0 Then
@@ -56,6 +57,7 @@ Public Class Properties
             Return c
         Finally
             c = Nothing
+            If Not sr Is Nothing Then sr.Close()
             sr = Nothing
         End Try
     End Function
@@ -96,7 +98,7 @@ Public Class Properties
             If Not path.EndsWith("\") Then path &= "\"
             If Not Directory.Exists(path) Then
                 path.TrimStart(Convert.ToChar("\"))
-                path = RadiusDirectory.FullName + path
+                path = RadiusDirectory.FullName + "etc\raddb\"
             End If
             Return New DirectoryInfo(path)
         End Get
@@ -117,9 +119,9 @@ Public Class Properties
                 Dim pos As Integer = text.IndexOf("port = ", 0) + 7
                 pos = text.IndexOf("port = ", pos) + 7
                 ' The value and its line feed must fall within 10 characters after "port = ", or
-                ' Substring throws.
+                ' Substring throws. Trim drops the carriage return of a Windows line end.
                 text = text.Substring(pos, 10)
-                text = text.Substring(0, text.IndexOf(Chr(10)))
+                text = text.Substring(0, text.IndexOf(Chr(10))).Trim
                 ' A stored 0 stands for the configured default port.
                 If text = "0" Then
                     Return DefaultPort

@@ -54,6 +54,7 @@ Public Class ShowSQLForm
             UnLock_Chk.Checked = False
 
         Catch ex As Exception
+            dbcConnection.Close()
             ErrString = ex.ToString
             MsgBox(ErrString, MsgBoxStyle.Exclamation, "Data Selection Error")
         End Try

@@ -29,6 +29,7 @@ Public Class ViewReportForm
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
         ' Keeps the viewer 20 pixels smaller than the window's outer size in each direction.
         Me.rptViewer.Size = New System.Drawing.Size(Size.Width - 20, Size.Height - 20)
+        MyBase.OnResize(e)
 
     End Sub
     Public Sub ShowReport(ByVal strSQL As String)
@@ -103,6 +104,7 @@ Public Class ViewReportForm
             rptViewer.RefreshReport()
 
         Catch ex As Exception
+            dbcConnection.Close()
             Dim ErrString As String = ""
             ErrString = ex.ToString
             MsgBox(ErrString, MsgBoxStyle.Exclamation, "Report Error")

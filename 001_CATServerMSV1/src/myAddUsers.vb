@@ -16,6 +16,7 @@ Public Class myAddUsers
         ' The grid takes the width less 30 and the height left below the group box less 20. At the
         ' designed 647 x 299 it is 617 x 135 (299 - 144 - 20).
         UsersView1.Size = New Size(Me.Size.Width - 30, (Me.Size.Height - UserDetailsGroupBox.Size.Height) - 20)
+        MyBase.OnResize(e)
     End Sub
 
 #End Region
@@ -58,10 +59,11 @@ Public Class myAddUsers
                     Case "ComboBox"
                         obj.text = UsersView1.CurrentRow.Cells(t).Value & ""
                     Case "CheckBox"
-                        ' A non-numeric cell leaves the checkbox unchanged, so it can keep the
-                        ' state of the previously clicked row.
+                        ' A non-numeric cell, such as a null flag, clears the checkbox.
                         If IsNumeric(UsersView1.CurrentRow.Cells(t).Value) Then
                             obj.Checked = UsersView1.CurrentRow.Cells(t).Value
+                        Else
+                            obj.Checked = False
                         End If
                 End Select
             End If
@@ -105,11 +107,13 @@ Public Class myAddUsers
         Next
         LoginName_Txt.Enabled = True
         LoginName_Txt.ReadOnly = False
+        Administrator_Ck.Enabled = True
+        Enabled_Ck.Enabled = True
         ExpirationDate_Dt.Value = DateAdd(Microsoft.VisualBasic.DateInterval.Year, 1, Now)
     End Sub
     ''' <summary>
-    ''' Creation is in two steps. The server component creates the identity with DefaultPW, then the
-    ''' other columns are written by LoginName. If the second step fails, the identity exists
+    ''' Creation is in two steps. The server component creates the identity with the fixed password
+    ''' typed (DefaultPW without fixed passwords), then the other columns are written by LoginName. If the second step fails, the identity exists
     ''' without those columns.
     ''' </summary>
     Public Sub AddUser()
@@ -142,7 +146,7 @@ Public Class myAddUsers
         Try
             ' Lets pending window messages run before the blocking COM call.
             Application.DoEvents()
-            RetVal = SCV.CreateUser(globaladms, LoginName_Txt.Text, FullName_Txt.Text, Email_Txt.Text, DefaultPW, Administrator_Ck.Checked, Comment_Txt.Text)
+            RetVal = SCV.CreateUser(globaladms, LoginName_Txt.Text, FullName_Txt.Text, Email_Txt.Text, IIf(UsingFixedPW, Trim(Password_Txt.Text), DefaultPW), Administrator_Ck.Checked, Comment_Txt.Text)
             ' A non-zero return is an error code, which GetErrorString turns into text.
             If RetVal <> 0 Then
                 MsgBox("Had an error defining the user: " & GetErrorString(RetVal), MsgBoxStyle.Exclamation, "User Error")
@@ -217,7 +221,7 @@ Public Class myAddUsers
             AddToLog("User add: " & UserID_Txt.Text & " successful.", "DEBUG")
 
         Catch e As Exception
-
+            connection.Close()
             MsgBox(e.ToString, MsgBoxStyle.Exclamation, "Data Selection Error")
             AddToLog("User add: " & UserID_Txt.Text & " Error: " & e.Message, "DEBUG")
 
@@ -291,6 +295,7 @@ Public Class myAddUsers
             connection.Close()
             AddToLog("User Disable: " & UserID_Txt.Text & " successful.", "DEBUG")
         Catch e As Exception
+            connection.Close()
             MsgBox(e.ToString, MsgBoxStyle.Exclamation, "Data Selection Error")
             AddToLog("User Disable: " & UserID_Txt.Text & " Error: " & e.Message, "DEBUG")
         Finally
@@ -358,6 +363,7 @@ Public Class myAddUsers
             connection.Close()
             AddToLog("User Enable: " & UserID_Txt.Text & " successful.", "DEBUG")
         Catch e As Exception
+            connection.Close()
             MsgBox(e.ToString, MsgBoxStyle.Exclamation, "Data Selection Error")
             AddToLog("User Ensable: " & UserID_Txt.Text & " Error: " & e.Message, "DEBUG")
         Finally
@@ -403,6 +409,7 @@ Public Class myAddUsers
         Dim strSQL As String
         Dim RetVal
         Dim newRandom As String = ""
+        Dim Done As Boolean = False
 
         connetionString = "DSN=" & DefDSN
         strSQL = ""
@@ -438,7 +445,9 @@ Public Class myAddUsers
             connection.Close()
 
             AddToLog("User Random: " & UserID_Txt.Text & " successful.", "DEBUG")
+            Done = True
         Catch e As Exception
+            connection.Close()
             MsgBox(e.ToString, MsgBoxStyle.Exclamation, "Data Selection Error")
             AddToLog("User Random: " & UserID_Txt.Text & " Error: " & e.Message, "DEBUG")
         Finally
@@ -451,7 +460,7 @@ Public Class myAddUsers
                 RefreshDataGridView(Me.UsersView1, DefDSN, CurrReportSQL)
                 refreshLists()
                 Clear()
-                MsgBox("Random string was generated successfuly. Please remember to provide Identity " & _
+                If Done Then MsgBox("Random string was generated successfuly. Please remember to provide Identity " & _
                     identityName & " the new SecretData.", _
                 MsgBoxStyle.OkOnly Or MsgBoxStyle.Information, "Successful update")
             End If
@@ -519,6 +528,7 @@ Public Class myAddUsers
             reader.Close()
             AddToLog("Initiating OrgUnit List success.", "DEBUG")
         Catch e As Exception
+            connection.Close()
             MsgBox(e.ToString, MsgBoxStyle.Exclamation, "Initiating Lists Error")
             AddToLog("Initiating OrgUnit List Error: " & e.Message, "DEBUG")
         End Try
@@ -645,7 +655,7 @@ Public Class myAddUsers
             ' failed column update.
             Try
                 If UsingFixedPW Then
-                    If Password_Txt.Text.Length > 0 And _
+                    If Len(Trim(Password_Txt.Text)) > 0 And _
                      Password_Txt.Text = PW_Txt.Text Then
                         Dim RetVal As Long
                         RetVal = SCV.SetPassword(globaladms, LoginName_Txt.Text, Trim(Password_Txt.Text))
@@ -662,6 +672,7 @@ Public Class myAddUsers
             End Try
 
         Catch e As Exception
+            connection.Close()
             MsgBox(e.ToString, MsgBoxStyle.Exclamation, "Data Selection Error")
             AddToLog("User Update: " & UserID_Txt.Text & " Error: " & e.Message, "DEBUG")
         Finally
@@ -712,6 +723,7 @@ Public Class myAddUsers
             command.Connection.Close()
             connection.Close()
         Catch e As Exception
+            If command.Connection IsNot Nothing Then command.Connection.Close()
             AddToLog("Could not Delete userid: " & UserID_Txt.Text & " err: " & e.Message, "DEBUG")
             MsgBox("Could not Delete userid: " & UserID_Txt.Text & " err: " & e.Message, MsgBoxStyle.Exclamation, "Remove Identity problem")
             ' After a failed delete, no event is written and the grid is not refreshed.

@@ -8,14 +8,14 @@ Public Class myCompanyDetails
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             CompanyLogoPath_Txt.Text = OpenFileDialog1.FileName()
             Try
-                ' The chosen path stays in the text box even when the file cannot be shown; load
-                ' errors are swallowed.
+                ' A file that cannot be shown is refused and its path taken out of the text box.
                 CompanyLogo_Pic.ImageLocation = CompanyLogoPath_Txt.Text
                 CompanyLogo_Pic.Load()
                 CompanyLogo_Pic.SizeMode = PictureBoxSizeMode.Zoom
                 CompanyLogo_Pic.Refresh()
             Catch ex As Exception
-
+                CompanyLogoPath_Txt.Text = ""
+                MsgBox("The selected file is not a readable image. " & ex.Message, MsgBoxStyle.Exclamation, "Company Logo")
             End Try
         End If
     End Sub

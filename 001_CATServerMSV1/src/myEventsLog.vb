@@ -9,6 +9,7 @@ Public Class myEventsLog
 
     Protected Overrides Sub OnResize(ByVal e As EventArgs)
         LogView1.Size = New Size(Me.Size.Width - 30, Me.Size.Height - LogView1.Top - 20)
+        MyBase.OnResize(e)
     End Sub
 
     Private Sub myEventsLog_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load

@@ -52,7 +52,11 @@ Public Class myRadiusConf
     End Sub
 
     Private Sub btnPrtUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrtUpdate.Click
-        Properties.Port = Convert.ToInt32(txtPort.Text)
+        Try
+            Properties.Port = Convert.ToInt32(txtPort.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Update Port", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
 
 
     End Sub

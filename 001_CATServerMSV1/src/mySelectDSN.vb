@@ -17,6 +17,9 @@ Public Class mySelectDSN
         If DBType_PB.SelectedIndex < 0 Then
             MsgBox("Please set the DB Tye.", vbOKOnly + vbExclamation, "DB Type missing")
             Exit Sub
+        ElseIf DSNList_Lst.SelectedIndex < 0 Then
+            MsgBox("Please select a DSN.", vbOKOnly + vbExclamation, "DSN missing")
+            Exit Sub
         Else
             DefDSN = DSNList_Lst.SelectedItem.ToString
             ' The list position is saved, not the name, and the load step restores the choice by
@@ -75,6 +78,7 @@ Public Class mySelectDSN
 
         'Start the program
         CallDSNF.Start()
+        CallDSNF.Dispose()
 
     End Sub
 
@@ -106,6 +110,10 @@ Public Class mySelectDSN
     ''' the test and its error is shown, so success means all four tables were reached.
     ''' </summary>
     Private Sub TestDSN_PB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TestDSN_PB.Click
+        If DSNList_Lst.SelectedIndex < 0 Then
+            MsgBox("Please select a DSN.", vbOKOnly + vbExclamation, "DSN missing")
+            Exit Sub
+        End If
         Dim TestConn As New System.Data.Odbc.OdbcConnection("Dsn=" & DSNList_Lst.SelectedItem.ToString)
         Dim TestCmd As New System.Data.Odbc.OdbcCommand
 
@@ -147,7 +155,7 @@ Public Class mySelectDSN
                 AddToLog("DSN was successfuly tested.", "DEBUG")
             End With
         Catch myerr As Exception
-
+            TestConn.Close()
             MsgBox("The selected DSN failed the test with error: " & myerr.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Testing Error")
             AddToLog("The selected DSN failed the test with error: " & myerr.Message, "DEBUG")
         End Try

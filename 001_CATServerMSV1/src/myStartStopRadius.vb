@@ -78,6 +78,8 @@ Public Class myStartStopRadius
             Next
         Catch exy As Exception
             Debug.Print("Stop problem: " & exy.Message)
+            ' Rethrown to the click handler, so no second server is launched beside this one.
+            Throw
         Finally
             p = Nothing
         End Try
@@ -102,6 +104,7 @@ Public Class myStartStopRadius
             ' The error is rethrown to the click handler, which logs it and shows it.
             Throw ex
         Finally
+            If myRA IsNot Nothing Then myRA.Dispose()
             myRA = Nothing
         End Try
     End Sub

@@ -7,6 +7,7 @@ Public Class myUserOTPDetails
     Protected Overrides Sub OnResize(ByVal e As EventArgs)
         ' Example: a 660x340 control with a 98-high group box gives a 620x182 grid.
         UsersView1.Size = New Size(Me.Size.Width - 40, Me.Size.Height - UserDetailsGroupBox.Size.Height - 60)
+        MyBase.OnResize(e)
     End Sub
 
     Public Sub New()
@@ -15,11 +16,11 @@ Public Class myUserOTPDetails
 
     Private Sub UsersView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles UsersView1.CellClick
         System.Diagnostics.Debug.Print("CellClick: " & e.ColumnIndex & " " & e.RowIndex)
-        Debug.Print(UsersView1.CurrentRow.Cells(0).Value & "")
         ' Column-header clicks (row index -1) leave the detail fields unchanged.
         If e.ColumnIndex >= 0 And e.RowIndex < 0 Then
             Exit Sub
         End If
+        Debug.Print(UsersView1.CurrentRow.Cells(0).Value & "")
 
         For Each TB As Object In UserDetailsGroupBox.Controls
             ' Only controls whose Tag names a grid column are filled from the row; OTP, secret
@@ -44,7 +45,7 @@ Public Class myUserOTPDetails
         Dim LoginName As String
         ' Read after the loop, so it holds the login name just copied from the clicked row.
         LoginName = LoginName_Txt.Text
-        ' If the lookup throws, the OTP and secret data boxes keep the previous user's values.
+        ' If the lookup throws, the OTP and secret data boxes are emptied.
         Try
             Dim CurrUser As Object
             Dim RetVal As Integer
@@ -52,6 +53,8 @@ Public Class myUserOTPDetails
             OTP_Txt.Text = CurrUser.OTP
             SecretData_Txt.Text = CurrUser.SecretData
         Catch ex As Exception
+            OTP_Txt.Text = ""
+            SecretData_Txt.Text = ""
         End Try
 
     End Sub
@@ -126,6 +129,7 @@ Public Class myUserOTPDetails
             MsgBox("OTP was verified successfuly.", MsgBoxStyle.Information)
         Catch ex As Exception
             Debug.Print(ex.Message)
+            MsgBox("Varify failed. Reason: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -152,7 +156,7 @@ Public Class myUserOTPDetails
                 row.Cells("Icon").Value = My.Resources.User
             End If
         Next
-        Debug.Print(UsersView1.Rows(0).Cells("Icon").ValueType.ToString)
+        If UsersView1.Rows.Count > 0 Then Debug.Print(UsersView1.Rows(0).Cells("Icon").ValueType.ToString)
     End Sub
 
     Private Sub UsersView1_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles UsersView1.ColumnWidthChanged

@@ -134,6 +134,7 @@ Public Class CATService : Inherits System.ServiceProcess.ServiceBase
 
                     .Start()
                 End With
+                p.Dispose()
             Catch ex As Exception
 
                 EventLog.WriteEntry(p.StartInfo.WorkingDirectory, EventLogEntryType.Error)
@@ -153,6 +154,7 @@ Public Class CATService : Inherits System.ServiceProcess.ServiceBase
             ' down cleanly.
             For Each p In Process.GetProcessesByName("radiusd")
                 p.Kill()
+                p.Dispose()
             Next
         Finally
             p = Nothing
@@ -167,6 +169,7 @@ Public Class CATService : Inherits System.ServiceProcess.ServiceBase
             ' absent value comes back as Nothing.
             regKey = Registry.LocalMachine.CreateSubKey("Software\SyvaVex\Settings", RegistryKeyPermissionCheck.ReadSubTree)
             temp = CStr(regKey.GetValue(SKey))
+            regKey.Close()
         Catch ex As Exception
             Debug.Print("Get Registery key: " & SKey & " Problem : " & ex.Message)
         End Try

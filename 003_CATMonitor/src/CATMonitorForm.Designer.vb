@@ -100,6 +100,7 @@ Partial Class CATMonitorForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(292, 266)
         Me.Name = "CATMonitorForm"
+        Me.ShowInTaskbar = False
         Me.Text = "CAT Monitor - hidden"
         Me.WindowState = System.Windows.Forms.FormWindowState.Minimized
         Me.ContextMenuStrip1.ResumeLayout(False)

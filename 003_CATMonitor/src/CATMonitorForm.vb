@@ -87,6 +87,7 @@ Public Class CATMonitorForm
 
         Catch ex As Exception
             Debug.Print(ex.Message)
+            MsgBox("Could not start CAT Service: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -124,10 +125,11 @@ Public Class CATMonitorForm
         Dim tmpval As String = DefVal
         Try
             Dim sk As Microsoft.Win32.RegistryKey
-            ' Opens the key, creating it if absent; any failure leaves DefVal as the result.
-            sk = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\SyvaVex\Settings", Microsoft.Win32.RegistryKeyPermissionCheck.Default)
+            ' Opens the key for reading only; a missing key or any failure leaves DefVal as the result.
+            sk = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\SyvaVex\Settings")
 
             tmpval = sk.GetValue(SKey)
+            sk.Close()
         Catch ex As Exception
             Debug.Print("Get Registery key: " & SKey & " Problem : " & ex.Message)
         End Try

@@ -23,6 +23,8 @@ Public Class IdentityTests
         Ui.Run(Sub() Globals.UsingFixedPW = True)
         Try
             Assert.Contains("Password is Required", Program.AddIdentity("dave", ""))
+            Program.AddIdentity("dave", "", "Sales", "pw-dave")
+            Assert.Contains("OTP was verified successfuly.", Program.Verify("dave", Function(otp) otp, "pw-dave"))
         Finally
             Ui.Run(Sub() Globals.UsingFixedPW = False)
         End Try
@@ -66,6 +68,9 @@ Public Class IdentityTests
         Program.AddIdentity("bob", "")
         Program.Locate(Sub(f) Ui.Type(f, "LoginName_Txt", "bo"))
         Assert.Equal({"bob"}, Ui.Run(Function() Grids.Column(Users(), "LoginName")).ToArray())
+        ' A second Locate keeps the first one's condition.
+        Program.Locate(Sub(f) Ui.Type(f, "LoginName_Txt", "o"))
+        Assert.Equal({"bob"}, Ui.Run(Function() Grids.Column(Users(), "LoginName")).ToArray())
         ' A row of the filtered list fills the details as it does before a Locate.
         Ui.Run(Sub() Grids.ClickRow(Users(), "LoginName", "bob"))
         Assert.Equal("bob", Ui.Run(Function() Ui.Find(Of Control)(Program.Panel(), "LoginName_Txt").Text))
@@ -75,6 +80,10 @@ Public Class IdentityTests
                    Grids.ClickRow(Users(), "LoginName", "bob")
                    Program.Form().Clear.PerformClick()
                    Assert.Equal("", Ui.Find(Of Control)(Program.Panel(), "LoginName_Txt").Text)
+                   ' After root's row, Clear lets the next identity's flags be set again.
+                   Grids.ClickRow(Users(), "LoginName", "root")
+                   Program.Form().Clear.PerformClick()
+                   Assert.True(Ui.Find(Of CheckBox)(Program.Panel(), "Administrator_Ck").Enabled And Ui.Find(Of CheckBox)(Program.Panel(), "Enabled_Ck").Enabled)
                End Sub)
     End Sub
 

@@ -77,6 +77,12 @@ Public Class InstallationTests
                    Assert.Contains(Program.TestDSN, list.Items.Cast(Of String)())
                    Ui.Click(page, "ConfirmDSN_PB")
                    Assert.Contains("Please set the DB Tye.", Ui.LastMessage())
+                   list.SelectedIndex = -1
+                   Ui.Click(page, "TestDSN_PB")
+                   Assert.Contains("Please select a DSN.", Ui.LastMessage())
+                   Ui.Find(Of ComboBox)(page, "DBType_PB").SelectedIndex = 2
+                   Ui.Click(page, "ConfirmDSN_PB")
+                   Assert.Contains("Please select a DSN.", Ui.LastMessage())
                End Sub)
         Dim init As Control = Program.Open("initCAT")
         Ui.Run(Sub()

@@ -59,6 +59,12 @@ Public Class LogTests
             Assert.Equal(If(range(1) > Today, 2, 0), Ui.Run(Function() Program.Grid("LogView1").Rows.Count))
             Ui.Run(Sub() Program.Form().ResetSelection.PerformClick())
         Next
+        ' A lone To date, late today, is taken as the From date: today's logons.
+        Program.Locate(Sub(f)
+                           Dim toDate As DateTimePicker = Ui.Find(Of DateTimePicker)(f, "Date_Dt1")
+                           toDate.Value = Today.AddDays(1).AddSeconds(-1) : toDate.Checked = True
+                       End Sub)
+        Assert.Equal(2, Ui.Run(Function() Program.Grid("LogView1").Rows.Count))
     End Sub
 
     <Fact>

@@ -118,7 +118,7 @@ Public Module Program
     End Function
 
     ''' <summary>Adds an identity through Identity Manager; returns the last message shown.</summary>
-    Public Function AddIdentity(ByVal login As String, ByVal email As String, Optional ByVal orgUnit As String = "Sales") As String
+    Public Function AddIdentity(ByVal login As String, ByVal email As String, Optional ByVal orgUnit As String = "Sales", Optional ByVal password As String = "") As String
         Return Ui.Run(Function()
                           Ui.Messages.Clear()
                           Dim page As Control = Open("AddUser")
@@ -126,18 +126,21 @@ Public Module Program
                           Ui.Type(page, "FullName_Txt", login & " Full")
                           Ui.Type(page, "Email_Txt", email)
                           Ui.Find(Of ComboBox)(page, "OrgUnit_PD").Text = orgUnit
+                          Ui.Type(page, "Password_Txt", password)
+                          Ui.Type(page, "PW_Txt", password)
                           Form().AddUser.PerformClick()
                           Return Ui.LastMessage()
                       End Function)
     End Function
 
     ''' <summary>Verifies an OTP in Identity OTP Details: otp turns the shown OTP into the one typed.</summary>
-    Public Function Verify(ByVal login As String, ByVal otp As Func(Of String, String)) As String
+    Public Function Verify(ByVal login As String, ByVal otp As Func(Of String, String), Optional ByVal password As String = "") As String
         Return Ui.Run(Function()
                           If Panel().Name <> "myUserOTPDetails" Then Open("UserOTPDetails")
                           Dim page As Control = Panel()
                           Grids.ClickRow(Ui.Find(Of DataGridView)(page, "UsersView1"), "LoginName", login)
                           Ui.Type(page, "VerifyOTP_Txt", otp(Ui.Find(Of Control)(page, "OTP_Txt").Text))
+                          Ui.Type(page, "UserPW_Txt", password)
                           Ui.Click(page, "Verify_PB")
                           Return Ui.LastMessage()
                       End Function)

@@ -52,6 +52,9 @@ Public Class RadiusTests
                    Ui.Click(page, "btnPrtDefault")
                    Assert.Equal("1812", Ui.Find(Of Control)(page, "txtPort").Text)
                    Assert.Equal(2, Text.RegularExpressions.Regex.Matches(Conf("radiusd.conf"), "port = 0\n").Count)
+                   Ui.Type(page, "txtPort", "")
+                   Ui.Click(page, "btnPrtUpdate")
+                   Assert.StartsWith("Update Port", Ui.LastMessage())
 
                    Assert.Equal("C:\SyvaVex\CATManagementSystem\VerifyOTP.exe", Ui.Find(Of Control)(page, "txtVerifyOTP").Text)
                    Ui.Type(page, "txtVerifyOTP", "D:\otp\check.exe")
@@ -61,6 +64,9 @@ Public Class RadiusTests
                    Ui.Click(page, "btnVerReset")
                    Assert.Equal("D:\otp\check.exe", Ui.Find(Of Control)(page, "txtVerifyOTP").Text)
                End Sub)
+        ' The stored 0 of a radiusd.conf with Windows line ends still means the default port.
+        IO.File.WriteAllText(IO.Path.Combine(radius, "etc", "raddb", "radiusd.conf"), Conf("radiusd.conf").Replace(vbLf, vbCrLf))
+        Assert.Equal("1812", Ui.Run(Function() Ui.Find(Of Control)(Program.Open("RadiusConf"), "txtPort").Text))
     End Sub
 
     Private Shared Sub Toolbar(ByVal page As Control, ByVal button As String)
