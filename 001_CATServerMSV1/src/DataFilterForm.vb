@@ -11,6 +11,7 @@ Public Class DataFilterForm
     Dim lcRowY As Integer ' Holds the True y location of the new control
     Dim Col1X, Col2X As Integer
     Dim BaseSelection As String
+    Dim ReportSQL As String ' The report SQL as the dialog found it
     Dim LCurrSelectionTable As String
     ''' <summary>
     ''' One row per filterable column, rows 0 to 20, so at most 21 fields. Column 0 holds the name,
@@ -22,6 +23,7 @@ Public Class DataFilterForm
     Private Sub DataFilterForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Col1X = 30
         Col2X = 150
+        ReportSQL = CurrReportSQL
         BuildFields()
         Label1.Text = "Please enter your selection and use the OK or Cancell buttons to continue." & vbCrLf & "Use the Show SQL button to view/modify the generated SQL Select command."
 
@@ -361,9 +363,10 @@ Public Class DataFilterForm
     End Sub
 
     Private Sub PraseSQL()
-        ' The whole report SQL is parsed, so its WHERE and ORDER BY parts are kept. The select list
-        ' keeps its case, so the grid's columns keep their names after a Locate.
-        Dim cSelect As String = CurrReportSQL
+        ' The whole report SQL, as the dialog found it, is parsed, so its WHERE and ORDER BY parts
+        ' are kept. The select list keeps its case, so the grid's columns keep their names after a
+        ' Locate.
+        Dim cSelect As String = ReportSQL
         Dim cSort As String = ""
         Dim cWhere As String = ""
         Dim NewWhere As String = ""
