@@ -86,6 +86,7 @@ Public Class DataFilterForm
             conn.Close()
 
         Catch e As Exception
+            conn.Close()
             ' Me.Close does not stop this method. The loop below still lays out any fields read
             ' before the error.
             MsgBox("DataFilter: Problem retreiving the selection fields. Error: " & e.Message, MsgBoxStyle.Exclamation, "Selection Error")
@@ -300,6 +301,7 @@ Public Class DataFilterForm
             conn.Close()
 
         Catch e As Exception
+            conn.Close()
             Debug.Print("Could not creat the List: " & fldName & ". Error: " & e.Message)
             AddToLog("Could not creat the List: " & fldName & ". Error: " & e.Message, "DEBUG")
         End Try
@@ -342,6 +344,7 @@ Public Class DataFilterForm
             conn.Close()
 
         Catch e As Exception
+            conn.Close()
             Debug.Print("Could not creat the Combo: " & fldName & ". Error: " & e.Message)
             AddToLog("Could not creat the Combo: " & fldName & ". Error: " & e.Message, "DEBUG")
         End Try

@@ -59,6 +59,7 @@ Public Class DataSelectionForm
             SelView.Size = New Size(Me.Width - 40, Me.Height - GroupBox1.Top * 7 - GroupBox1.Size.Height - Execute_PB.Size.Height)
 
         Catch ex As Exception
+            ProductConnection.Close()
             MsgBox(ex.ToString(), MsgBoxStyle.Exclamation, "Data Selection Error")
         End Try
     End Sub

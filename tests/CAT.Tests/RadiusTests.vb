@@ -22,6 +22,7 @@ Public Class RadiusTests
         Program.Login()
         Dim page As Control = Program.Open("UpdateRadiusDetails")
         Ui.Run(Sub()
+                   Assert.Equal("C:\SyvaVex\CATManagementSystem\RADIUS", Ui.Find(Of Control)(page, "RadiusPath_Txt").Text)
                    Ui.Type(page, "RadiusPath_Txt", radius & "-missing")
                    Ui.Click(page, "SaveRadiusPath_PB")
                    Assert.Contains("The Path entered does not exit or is invalid.", Ui.LastMessage())
