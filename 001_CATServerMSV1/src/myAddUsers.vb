@@ -113,8 +113,8 @@ Public Class myAddUsers
     End Sub
     ''' <summary>
     ''' Creation is in two steps. The server component creates the identity with the fixed password
-    ''' typed (DefaultPW without fixed passwords), then the other columns are written by LoginName. If the second step fails, the identity exists
-    ''' without those columns.
+    ''' typed (DefaultPW without fixed passwords), then the other columns are written by LoginName.
+    ''' If the second step fails, the identity exists without those columns.
     ''' </summary>
     Public Sub AddUser()
         If LoginName_Txt.TextLength = 0 Then
