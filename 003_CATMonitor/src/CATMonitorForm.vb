@@ -4,10 +4,10 @@ Public Class CATMonitorForm
     Dim msvc As ServiceController
     Dim CATServiceName As String = "CATService"
 
-    Private Sub TestMonitorForm_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+    Private Sub CATMonitorForm_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
         Me.NotifyIcon1.Dispose()
     End Sub
-    Private Sub TestMonitorForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub CATMonitorForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Hide()
         'To be a background app this is NECESSARY
 
@@ -30,7 +30,7 @@ Public Class CATMonitorForm
 
     End Sub
 
-    Private Sub OpenApplication_Click_1(sender As System.Object, e As System.EventArgs) Handles OpenApplication.Click
+    Private Sub OpenApplication_Click(sender As System.Object, e As System.EventArgs) Handles OpenApplication.Click
         Dim CatMSManagementSystem As New Process
         Try
             Dim processlist() As System.Diagnostics.Process
@@ -149,18 +149,18 @@ Public Class CATMonitorForm
 
     Private Sub RefreshRadius()
         Dim allServices As ServiceController() = ServiceController.GetServices
-        Dim oblservice As ServiceController
+        Dim objService As ServiceController
         Dim servicesColl As New Microsoft.VisualBasic.Collection
 
         Try
 
             If Not servicesColl Is Nothing Then servicesColl = New Microsoft.VisualBasic.Collection
 
-            For Each oblservice In allServices
-                If oblservice.ServiceName = CATServiceName Then
-                    servicesColl.Add(oblservice, oblservice.ServiceName)
+            For Each objService In allServices
+                If objService.ServiceName = CATServiceName Then
+                    servicesColl.Add(objService, objService.ServiceName)
                 End If
-            Next oblservice
+            Next objService
             ' Item throws when the service is not installed, so msvc keeps its previous value
             ' (Nothing on the first call). UpdateStatus then fails inside its Try, leaving the
             ' icon and menu unchanged.
