@@ -62,13 +62,13 @@ Public Class CATService : Inherits System.ServiceProcess.ServiceBase
     ''' Only "true" in any letter case turns Radius on; a missing, unreadable or other value leaves
     ''' it off.
     ''' </summary>
-    Dim RadiusISUsed As Boolean = CovBoolean(GetKey("UsingRadius"))
+    Dim RadiusIsUsed As Boolean = CovBoolean(GetKey("UsingRadius"))
     Dim RadiusMode As String = GetKey("RadiusMode")
     Protected Overrides Sub OnStart(ByVal args() As String)
         ' The source must be set before the first WriteEntry below.
         EventLog.Source = "CAT Service"
-        EventLog.WriteEntry("Started CAT Service at: " & Now & " Radius is used: " & RadiusISUsed)
-        If RadiusISUsed Then
+        EventLog.WriteEntry("Started CAT Service at: " & Now & " Radius is used: " & RadiusIsUsed)
+        If RadiusIsUsed Then
             ' RadiusPath is expected without a trailing backslash: "C:\radius" gives
             ' "C:\radius\bin\radiusd.exe".
             If System.IO.File.Exists(RadiusPath & "\bin\radiusd.exe") Then
@@ -85,13 +85,12 @@ Public Class CATService : Inherits System.ServiceProcess.ServiceBase
         EventLog.WriteEntry("Stoppeded CAT Service at: " & Now)
         ' This uses the same setting read at construction, so the stop decision always matches the
         ' start decision.
-        If RadiusISUsed Then
+        If RadiusIsUsed Then
             StopRadius()
         End If
     End Sub
 
     Private Function RadiusProcess() As Process
-        Dim p As Process
         Dim pA() As Process
         Try
             pA = Process.GetProcessesByName("radiusd")
@@ -99,7 +98,6 @@ Public Class CATService : Inherits System.ServiceProcess.ServiceBase
             Return pA(0)
         Finally
             pA = Nothing
-            p = Nothing
         End Try
     End Function
 
