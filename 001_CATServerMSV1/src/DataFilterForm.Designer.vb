@@ -23,7 +23,7 @@ Partial Class DataFilterForm
         Me.Execute_PB = New System.Windows.Forms.Button()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.SHowSQL_PB = New System.Windows.Forms.Button()
+        Me.ShowSQL_PB = New System.Windows.Forms.Button()
         Me.GroupBox1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -64,21 +64,21 @@ Partial Class DataFilterForm
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "Label1"
         '
-        'SHowSQL_PB
+        'ShowSQL_PB
         '
-        Me.SHowSQL_PB.Location = New System.Drawing.Point(279, 358)
-        Me.SHowSQL_PB.Name = "SHowSQL_PB"
-        Me.SHowSQL_PB.Size = New System.Drawing.Size(110, 23)
-        Me.SHowSQL_PB.TabIndex = 7
-        Me.SHowSQL_PB.Text = "Show SQL"
-        Me.SHowSQL_PB.UseVisualStyleBackColor = True
+        Me.ShowSQL_PB.Location = New System.Drawing.Point(279, 358)
+        Me.ShowSQL_PB.Name = "ShowSQL_PB"
+        Me.ShowSQL_PB.Size = New System.Drawing.Size(110, 23)
+        Me.ShowSQL_PB.TabIndex = 7
+        Me.ShowSQL_PB.Text = "Show SQL"
+        Me.ShowSQL_PB.UseVisualStyleBackColor = True
         '
         'DataFilterForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(424, 394)
-        Me.Controls.Add(Me.SHowSQL_PB)
+        Me.Controls.Add(Me.ShowSQL_PB)
         Me.Controls.Add(Me.Cancel_PB)
         Me.Controls.Add(Me.Execute_PB)
         Me.Controls.Add(Me.GroupBox1)
@@ -93,5 +93,5 @@ Partial Class DataFilterForm
     Friend WithEvents Execute_PB As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents SHowSQL_PB As System.Windows.Forms.Button
+    Friend WithEvents ShowSQL_PB As System.Windows.Forms.Button
 End Class

@@ -7,7 +7,7 @@ Imports System.Data.Odbc
 ''' </summary>
 Public Class DataFilterForm
     Dim lcRow As Integer = 0 'Holds the row number to add new fields
-    Dim lcRowHight As Integer = 25
+    Dim lcRowHeight As Integer = 25
     Dim lcRowY As Integer ' Holds the True y location of the new control
     Dim Col1X, Col2X As Integer
     Dim BaseSelection As String
@@ -102,8 +102,8 @@ Public Class DataFilterForm
                 lcRow += 1
                 ' Each row is 25 pixels below the instructions group. For example, row 1 is 1*25 +
                 ' 44 + 12 = 81.
-                lcRowY = (lcRow * lcRowHight) + GroupBox1.Size.Height + GroupBox1.Top
-                ' The label Tag is the row index into Fields, not the reader ordinal. PraseSQL
+                lcRowY = (lcRow * lcRowHeight) + GroupBox1.Size.Height + GroupBox1.Top
+                ' The label Tag is the row index into Fields, not the reader ordinal. ParseSQL
                 ' reads it back with Val to find the field's type.
                 Call AddNewLabel(Fld0, "" & a)
 
@@ -129,10 +129,10 @@ Public Class DataFilterForm
             Next
             lcRow += 1
             ' The extra 10 pixels separate the buttons from the last row of fields.
-            lcRowY = (lcRow * lcRowHight) + GroupBox1.Size.Height + GroupBox1.Top + 10
+            lcRowY = (lcRow * lcRowHeight) + GroupBox1.Size.Height + GroupBox1.Top + 10
             Execute_PB.Top = lcRowY
             Cancel_PB.Top = lcRowY
-            SHowSQL_PB.Top = lcRowY
+            ShowSQL_PB.Top = lcRowY
             ' The height is the button top plus three button heights, which is 24*3 = 72 pixels of
             ' room below the buttons.
             Me.Size = New Size(LNewFormWidth, Cancel_PB.Top + (Cancel_PB.Size.Height * 3))
@@ -144,7 +144,7 @@ Public Class DataFilterForm
 
     End Sub
     ''' <summary>
-    ''' Only field labels get a Tag. The "To:" labels have none, so PraseSQL skips them.
+    ''' Only field labels get a Tag. The "To:" labels have none, so ParseSQL skips them.
     ''' </summary>
     Sub AddNewLabel(ByVal fldName As String, ByVal fldTag As String)
         Dim lcNew As New Label
@@ -161,7 +161,7 @@ Public Class DataFilterForm
     Sub AddNewTextBox(ByVal fldName As String)
         Dim newTextBox As New TextBox
         Me.Controls.Add(newTextBox)
-        ' PraseSQL finds entry controls by name (field name plus "_Txt", "_Txt1", "_Dt", "_Dt1",
+        ' ParseSQL finds entry controls by name (field name plus "_Txt", "_Txt1", "_Dt", "_Dt1",
         ' "_PD" or "_Lst"). Renaming them breaks the lookup.
         newTextBox.Name = fldName & "_Txt"
         newTextBox.Top = lcRowY
@@ -359,13 +359,13 @@ Public Class DataFilterForm
     End Sub
 
     Private Sub Execute_PB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Execute_PB.Click
-        ' The form closes even when PraseSQL exits early on invalid input. In that case
+        ' The form closes even when ParseSQL exits early on invalid input. In that case
         ' CurrReportSQL is left unchanged.
-        PraseSQL()
+        ParseSQL()
         Me.Close()
     End Sub
 
-    Private Sub PraseSQL()
+    Private Sub ParseSQL()
         ' The whole report SQL, as the dialog found it, is parsed, so its WHERE and ORDER BY parts
         ' are kept. The select list keeps its case, so the grid's columns keep their names after a
         ' Locate.
@@ -619,9 +619,9 @@ Public Class DataFilterForm
 
     End Sub
 
-    Private Sub SHowSQL_PB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SHowSQL_PB.Click
+    Private Sub ShowSQL_PB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowSQL_PB.Click
         ' The SQL is built first, so the dialog works on the filtered CurrReportSQL.
-        PraseSQL()
+        ParseSQL()
         ' Reset before the dialog so that a value left from an earlier run cannot close this form.
         CurrFilterClose = False
         ShowSQLForm.ShowDialog()

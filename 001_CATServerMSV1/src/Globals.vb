@@ -197,7 +197,7 @@ Module Globals
             End If
         End If
     End Function
-    Public Sub RestInstallation() 'Reset installation (Just empties the tables but keeps the access code and db parameters)
+    Public Sub ResetInstallation() 'Reset installation (Just empties the tables but keeps the access code and db parameters)
         Dim adoConnection As Odbc.OdbcConnection
         Dim adoCommand As Odbc.OdbcCommand
         Dim AnswerQ As Long

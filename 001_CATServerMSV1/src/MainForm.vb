@@ -386,7 +386,7 @@ Public Class MainForm
                 If MsgBox("An error occured when trying to verify the CAT Init. This could be because the Database is not found (or not started). " & _
                 ControlChars.CrLf & "You can Reset the installation now and continue, or Abort to identify and fix the problem. " & _
                 ControlChars.CrLf & "Please press OK to Reset Installation or Cancel to Abort. ", MsgBoxStyle.Critical Or MsgBoxStyle.OkCancel, "About to Shutdown") = MsgBoxResult.Ok Then
-                    RestInstallation()
+                    ResetInstallation()
                 Else
                     Close()
                 End If

@@ -15,7 +15,7 @@ Public Class ShowSQLForm
         Me.Close()
     End Sub
 
-    Private Sub UnLock_Chkl_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnLock_Chk.CheckedChanged
+    Private Sub UnLock_Chk_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnLock_Chk.CheckedChanged
         ' User unlocked the SQL text for possible change/edit
         CurrReportSQL_Txt.ReadOnly = Not UnLock_Chk.Checked
         ' Unlocking disables Execute, so edited SQL must be tested again before it can run.

@@ -158,11 +158,11 @@ Public Class myAddUsers
         End Try
 
 
-        Dim connetionString As String
+        Dim connectionString As String
         Dim connection As OdbcConnection
         Dim command As OdbcCommand
 
-        connetionString = "DSN=" & DefDSN
+        connectionString = "DSN=" & DefDSN
         Dim strSQL As String = ""
         ' DBType 0 and 2 write booleans bare and 1 writes them quoted. Types 0 and 1 write dates
         ' in the culture-dependent "G" format. Type 2 turns Format "s" output
@@ -201,7 +201,7 @@ Public Class myAddUsers
                     "WHERE LoginName = ?"
         End Select
 
-        connection = New OdbcConnection(connetionString)
+        connection = New OdbcConnection(connectionString)
         command = New OdbcCommand(strSQL)
         ' ODBC parameters are positional, so the names are ignored. Add order must match the ?
         ' order: FullName, CellularNo, CellularType, OrgUnit, LoginName.
@@ -257,13 +257,13 @@ Public Class myAddUsers
             Exit Sub
         End If
 
-        Dim connetionString As String
+        Dim connectionString As String
         Dim connection As OdbcConnection
         Dim command As OdbcCommand
         Dim strSQL As String
         Dim RetVal
 
-        connetionString = "DSN=" & DefDSN
+        connectionString = "DSN=" & DefDSN
         strSQL = ""
         Select Case DBType
             Case 0
@@ -283,7 +283,7 @@ Public Class myAddUsers
                     "WHERE UserId = " & UserID_Txt.Text
         End Select
 
-        connection = New OdbcConnection(connetionString)
+        connection = New OdbcConnection(connectionString)
         command = New OdbcCommand(strSQL)
 
         Try
@@ -324,13 +324,13 @@ Public Class myAddUsers
             Exit Sub
         End If
 
-        Dim connetionString As String
+        Dim connectionString As String
         Dim connection As OdbcConnection
         Dim command As OdbcCommand
         Dim strSQL As String
         Dim RetVal
 
-        connetionString = "DSN=" & DefDSN
+        connectionString = "DSN=" & DefDSN
         strSQL = ""
         Select Case DBType
             Case 0
@@ -350,7 +350,7 @@ Public Class myAddUsers
                     "WHERE UserId = " & UserID_Txt.Text
         End Select
 
-        connection = New OdbcConnection(connetionString)
+        connection = New OdbcConnection(connectionString)
         command = New OdbcCommand(strSQL)
 
         Try
@@ -403,7 +403,7 @@ Public Class myAddUsers
             End If
         End If
 
-        Dim connetionString As String
+        Dim connectionString As String
         Dim connection As OdbcConnection
         Dim command As OdbcCommand
         Dim strSQL As String
@@ -411,7 +411,7 @@ Public Class myAddUsers
         Dim newRandom As String = ""
         Dim Done As Boolean = False
 
-        connetionString = "DSN=" & DefDSN
+        connectionString = "DSN=" & DefDSN
         strSQL = ""
         Select Case DBType
             Case 0
@@ -431,7 +431,7 @@ Public Class myAddUsers
                     "WHERE LoginName = ?"
         End Select
 
-        connection = New OdbcConnection(connetionString)
+        connection = New OdbcConnection(connectionString)
         command = New OdbcCommand(strSQL)
         command.Parameters.Add("@Random", newRandom)
         command.Parameters.Add("@LoginName", Trim(LoginName_Txt.Text))
@@ -505,12 +505,12 @@ Public Class myAddUsers
         OrgUnit_PD.Items.Clear()
         CellularType_PD.Items.Clear()
 
-        Dim connetionString As String
+        Dim connectionString As String
         Dim connection As OdbcConnection
         Dim command As OdbcCommand
         Dim reader As OdbcDataReader
-        connetionString = "DSN=" & DefDSN
-        connection = New OdbcConnection(connetionString)
+        connectionString = "DSN=" & DefDSN
+        connection = New OdbcConnection(connectionString)
         AddToLog("Initiating Lists. ", "DEBUG")
 
         Try
@@ -585,12 +585,12 @@ Public Class myAddUsers
             Exit Sub
         End If
 
-        Dim connetionString As String
+        Dim connectionString As String
         Dim connection As OdbcConnection
         Dim command As OdbcCommand
         Dim sessionID As Long
 
-        connetionString = "DSN=" & DefDSN
+        connectionString = "DSN=" & DefDSN
         Dim strSQL As String = ""
         Select Case DBType
             Case 0
@@ -631,7 +631,7 @@ Public Class myAddUsers
                     "WHERE UserId = " & UserID_Txt.Text
         End Select
 
-        connection = New OdbcConnection(connetionString)
+        connection = New OdbcConnection(connectionString)
         command = New OdbcCommand(strSQL)
         ' Positional order must match the ? marks: FullName, CellularNo, CellularType, OrgUnit,
         ' Comment, Email.
@@ -706,17 +706,17 @@ Public Class myAddUsers
         MsgBoxStyle.OkCancel Or MsgBoxStyle.Exclamation Or _
         MsgBoxStyle.Critical, "Remove Identity") <> MsgBoxResult.Ok Then Exit Sub
 
-        Dim connetionString As String
+        Dim connectionString As String
         Dim strSQL As String
         Dim command As OdbcCommand
-        connetionString = "DSN=" & DefDSN
+        connectionString = "DSN=" & DefDSN
         ' The row is removed only from the Users table. No server component call is made here.
         strSQL = "DELETE From Users WHERE UserID = " & UserID_Txt.Text
 
         command = New OdbcCommand(strSQL)
         Try
 
-            Dim connection As New OdbcConnection(connetionString)
+            Dim connection As New OdbcConnection(connectionString)
             command.Connection = connection
             connection.Open()
             command.ExecuteNonQuery()
@@ -738,7 +738,7 @@ Public Class myAddUsers
         command.CommandText = strSQL
 
         Try
-            Dim connection As New OdbcConnection(connetionString)
+            Dim connection As New OdbcConnection(connectionString)
             command.Connection = connection
             connection.Open()
             command.ExecuteNonQuery()

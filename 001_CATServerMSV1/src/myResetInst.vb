@@ -10,7 +10,7 @@ Public Class myResetInst
         If MsgBoxChoice <> MsgBoxResult.Ok Then
             Exit Sub
         End If
-        Call RestInstallation()
+        Call ResetInstallation()
         ' Closing runs only after the reset returns; an exception there skips it.
         My.Forms.MainForm.Close()
     End Sub

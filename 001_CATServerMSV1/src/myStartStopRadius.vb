@@ -76,8 +76,8 @@ Public Class myStartStopRadius
             For Each p In System.Diagnostics.Process.GetProcessesByName("radiusd")
                 p.Kill()
             Next
-        Catch exy As Exception
-            Debug.Print("Stop problem: " & exy.Message)
+        Catch ex As Exception
+            Debug.Print("Stop problem: " & ex.Message)
             ' Rethrown to the click handler, so no second server is launched beside this one.
             Throw
         Finally

@@ -103,7 +103,7 @@ Public Class LogTests
                                                                                    Ui.Click(s, "Back_PB")
                                                                                End If
                                                                            End Sub)
-                                               Ui.Click(f, "SHowSQL_PB")
+                                               Ui.Click(f, "ShowSQL_PB")
                                                If f.Visible Then Ui.Click(f, "Cancel_PB")
                                            End Sub)
             Ui.Run(Sub() Program.Form().Locate.PerformClick())
