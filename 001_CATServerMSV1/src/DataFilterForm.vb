@@ -373,7 +373,7 @@ Public Class DataFilterForm
         Dim cSort As String = ""
         Dim cWhere As String = ""
         Dim NewWhere As String = ""
-        Dim lcSelect As String ' Holds the existing Where clause
+        Dim lcWhere As String ' Holds the existing Where clause
         Dim TmpField, TmpValue As String
         Dim FieldNo As Integer
         Dim FieldType As String
@@ -383,17 +383,17 @@ Public Class DataFilterForm
         CurrReportFomatedSelection = ""
 
         'Get the SQL Parts to modifed aloc
-        Dim WherePart As Integer = InStr(UCase(cSelect), "ORDER BY")
-        Dim SortPart As Integer = InStr(UCase(cSelect), "WHERE")
-        If WherePart > 0 Then 'get the Sort part
-            cSort = Mid(cSelect, WherePart)
-            cSelect = Trim(Mid(cSelect, 1, WherePart - 1))
+        Dim SortPart As Integer = InStr(UCase(cSelect), "ORDER BY")
+        Dim WherePart As Integer = InStr(UCase(cSelect), "WHERE")
+        If SortPart > 0 Then 'get the Sort part
+            cSort = Mid(cSelect, SortPart)
+            cSelect = Trim(Mid(cSelect, 1, SortPart - 1))
         End If
-        If SortPart > 0 Then 'get The Where Part
+        If WherePart > 0 Then 'get The Where Part
             ' The existing condition is wrapped in parentheses so it can be ANDed with the new
             ' ones.
-            lcSelect = "(" & Trim(Mid(cSelect, SortPart + 5)) & ")"
-            cSelect = Trim(Mid(cSelect, 1, SortPart - 1))
+            lcWhere = "(" & Trim(Mid(cSelect, WherePart + 5)) & ")"
+            cSelect = Trim(Mid(cSelect, 1, WherePart - 1))
         End If
 
         cWhere = ""
@@ -605,9 +605,9 @@ Public Class DataFilterForm
 
         ' Add Any New Where Items
         If Len(Trim(cWhere)) > 0 Then
-            If lcSelect <> "" Then
+            If lcWhere <> "" Then
                 ' The old condition and the new ones must both hold.
-                cSelect = cSelect & " WHERE (" & lcSelect & " AND " & cWhere + ")"
+                cSelect = cSelect & " WHERE (" & lcWhere & " AND " & cWhere + ")"
             Else
                 cSelect = cSelect & " WHERE ( " & cWhere & " )"
             End If

@@ -17,24 +17,24 @@ Public Class DataSelectionForm
         Dim SelDT As System.Data.DataTable = New DataTable("Variables")
         Dim ConnStr As String = "DSN=" + DefDSN
 
-        Dim ProductConnection As OdbcConnection = New OdbcConnection(ConnStr)
+        Dim SelConnection As OdbcConnection = New OdbcConnection(ConnStr)
         AddToLog("Build Fields. ", "DEBUG")
         Dim SelName As String
         Dim SelType As String
         Dim ct As Integer
         Try
-            Dim ProductsCommand As OdbcCommand = New OdbcCommand(CurrReportSQL)
-            ProductsCommand.Connection = ProductConnection
-            ProductConnection.Open()
-            Dim ProductDataReader As OdbcDataReader = ProductsCommand.ExecuteReader()
+            Dim SelCommand As OdbcCommand = New OdbcCommand(CurrReportSQL)
+            SelCommand.Connection = SelConnection
+            SelConnection.Open()
+            Dim SelReader As OdbcDataReader = SelCommand.ExecuteReader()
             Dim values(3) As Object
             SelDT.Columns.Add("Variable", Type.GetType("System.String"))
             SelDT.Columns.Add("Is", Type.GetType("System.String"))
             SelDT.Columns.Add("Value 1", Type.GetType("System.String"))
             SelDT.Columns.Add("and Value 2", Type.GetType("System.String"))
-            For ct = 0 To ProductDataReader.FieldCount - 1
-                SelName = ProductDataReader.GetName(ct)
-                SelType = ProductDataReader.GetFieldType(ct).ToString
+            For ct = 0 To SelReader.FieldCount - 1
+                SelName = SelReader.GetName(ct)
+                SelType = SelReader.GetFieldType(ct).ToString
                 values(0) = SelName
                 Select Case SelType
                     Case "System.Int32", "System.Int64", "System.Decimal", "System.Double", "System.Single"
@@ -48,9 +48,9 @@ Public Class DataSelectionForm
                 End Select
                 SelDT.Rows.Add(values)
             Next
-            ProductsCommand.Connection.Close()
-            ProductDataReader.Close()
-            ProductConnection.Close()
+            SelCommand.Connection.Close()
+            SelReader.Close()
+            SelConnection.Close()
             AddToLog("Build success.", "DEBUG")
             SelView.DataSource = SelDT
             ' Name and operator come from the query; only the two value columns are editable.
@@ -59,7 +59,7 @@ Public Class DataSelectionForm
             SelView.Size = New Size(Me.Width - 40, Me.Height - GroupBox1.Top * 7 - GroupBox1.Size.Height - Execute_PB.Size.Height)
 
         Catch ex As Exception
-            ProductConnection.Close()
+            SelConnection.Close()
             MsgBox(ex.ToString(), MsgBoxStyle.Exclamation, "Data Selection Error")
         End Try
     End Sub

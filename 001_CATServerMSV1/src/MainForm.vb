@@ -456,7 +456,7 @@ Public Class MainForm
         End If
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Locate.Click
+    Private Sub Locate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Locate.Click
         If MyPanel.Controls.Count > 0 Then
             Try
                 ' Dispatch is by the hosted control's Name. An exception from the late-bound call

@@ -24,7 +24,7 @@ Partial Class mySelectDSN
         Me.DSNList_Lst = New System.Windows.Forms.ComboBox
         Me.Label1 = New System.Windows.Forms.Label
         Me.OpenDefDSN_PB = New System.Windows.Forms.Button
-        Me.DBType_PB = New System.Windows.Forms.ComboBox
+        Me.DBType_PD = New System.Windows.Forms.ComboBox
         Me.Label3 = New System.Windows.Forms.Label
         Me.RefreshLst_PB = New System.Windows.Forms.Button
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
@@ -71,15 +71,15 @@ Partial Class mySelectDSN
         Me.OpenDefDSN_PB.Text = "Define New DSN"
         Me.OpenDefDSN_PB.UseVisualStyleBackColor = True
         '
-        'DBType_PB
+        'DBType_PD
         '
-        Me.DBType_PB.FormattingEnabled = True
-        Me.DBType_PB.Items.AddRange(New Object() {"MS Access", "MS SQL Server", "MySQL"})
-        Me.DBType_PB.Location = New System.Drawing.Point(206, 172)
-        Me.DBType_PB.Name = "DBType_PB"
-        Me.DBType_PB.Size = New System.Drawing.Size(97, 21)
-        Me.DBType_PB.TabIndex = 5
-        Me.ToolTip1.SetToolTip(Me.DBType_PB, "It is im;portant that you select the correct DB Type to avoid errors later.")
+        Me.DBType_PD.FormattingEnabled = True
+        Me.DBType_PD.Items.AddRange(New Object() {"MS Access", "MS SQL Server", "MySQL"})
+        Me.DBType_PD.Location = New System.Drawing.Point(206, 172)
+        Me.DBType_PD.Name = "DBType_PD"
+        Me.DBType_PD.Size = New System.Drawing.Size(97, 21)
+        Me.DBType_PD.TabIndex = 5
+        Me.ToolTip1.SetToolTip(Me.DBType_PD, "It is im;portant that you select the correct DB Type to avoid errors later.")
         '
         'Label3
         '
@@ -146,7 +146,7 @@ Partial Class mySelectDSN
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.RefreshLst_PB)
         Me.Controls.Add(Me.Label3)
-        Me.Controls.Add(Me.DBType_PB)
+        Me.Controls.Add(Me.DBType_PD)
         Me.Controls.Add(Me.OpenDefDSN_PB)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.DSNList_Lst)
@@ -163,7 +163,7 @@ Partial Class mySelectDSN
     Friend WithEvents DSNList_Lst As System.Windows.Forms.ComboBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents OpenDefDSN_PB As System.Windows.Forms.Button
-    Friend WithEvents DBType_PB As System.Windows.Forms.ComboBox
+    Friend WithEvents DBType_PD As System.Windows.Forms.ComboBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents RefreshLst_PB As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox

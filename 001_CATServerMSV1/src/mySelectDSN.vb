@@ -14,7 +14,7 @@ Public Class mySelectDSN
     End Sub
 
     Private Sub ConfirmDSN_PB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfirmDSN_PB.Click
-        If DBType_PB.SelectedIndex < 0 Then
+        If DBType_PD.SelectedIndex < 0 Then
             MsgBox("Please set the DB Tye.", vbOKOnly + vbExclamation, "DB Type missing")
             Exit Sub
         ElseIf DSNList_Lst.SelectedIndex < 0 Then
@@ -24,10 +24,10 @@ Public Class mySelectDSN
             DefDSN = DSNList_Lst.SelectedItem.ToString
             ' The list position is saved, not the name, and the load step restores the choice by
             ' this same index.
-            DBType = DBType_PB.SelectedIndex
-            ' The indexes follow the order of the DBType_PB items set in the designer (Access, SQL
+            DBType = DBType_PD.SelectedIndex
+            ' The indexes follow the order of the DBType_PD items set in the designer (Access, SQL
             ' Server, MySQL), so reordering those items changes which type is saved.
-            Select Case DBType_PB.SelectedIndex
+            Select Case DBType_PD.SelectedIndex
                 Case 0
                     SCV.DBType = CATSERVERDLL2Lib.DBTypeEnum.DB_ACCESS
                 Case 1
@@ -46,12 +46,12 @@ Public Class mySelectDSN
 
     Private Sub mySelectDSN_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label2.Text = "Please select the DSN (Data Set Name)" & vbCrLf & "that connects the Database to the CAT System." & vbCrLf & "The DSN has to be prevously defined. If you have not" & vbCrLf & "defined one yet - please define it now and then Refresh the" & vbCrLf & "list." & vbCrLf & vbCrLf & "To continue, please Test and Save your Selection"
-        DBType_PB.SelectedIndex = -1
+        DBType_PD.SelectedIndex = -1
         RefreshDSNList()
         ' With no saved DSN the DB type stays empty, so Save is refused until the user picks one.
         If DefDSN <> "" Then
             AssignDSN()
-            DBType_PB.SelectedIndex = Globals.DBType
+            DBType_PD.SelectedIndex = Globals.DBType
         End If
     End Sub
 

@@ -4,12 +4,12 @@ Public Class myStartStopRadius
     Dim msvc As ServiceController
     Dim mcolSvcs As Collection = New Collection
     Dim CATServiceName As String = "CATService"
-    Dim ProcessExists As Boolean = False
+    Dim ServiceExists As Boolean = False
 
     Private Sub myStartStopRadius_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Label2.Text = "To start/Stop the Radius Server please press the Button."
         StartMode_PD.SelectedIndex = 0
-        If Not ProcessExists Then
+        If Not ServiceExists Then
             StartStop_PB.Enabled = False
             Exit Sub
         End If
@@ -128,10 +128,10 @@ Public Class myStartStopRadius
         For Each mysvc As ServiceController In ServiceProcess.ServiceController.GetServices
             If mysvc.ServiceName = CATServiceName Then
                 mcolSvcs.Add(mysvc, mysvc.ServiceName)
-                ProcessExists = True
+                ServiceExists = True
             End If
         Next mysvc
-        If ProcessExists Then
+        If ServiceExists Then
             ' msvc is set only when the service was found. Otherwise Load disables the button and
             ' returns early, so msvc is never read.
             msvc = mcolSvcs.Item(CATServiceName)

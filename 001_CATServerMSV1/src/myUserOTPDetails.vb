@@ -22,18 +22,18 @@ Public Class myUserOTPDetails
         End If
         Debug.Print(UsersView1.CurrentRow.Cells(0).Value & "")
 
-        For Each TB As Object In UserDetailsGroupBox.Controls
+        For Each cntrl As Object In UserDetailsGroupBox.Controls
             ' Only controls whose Tag names a grid column are filled from the row; OTP, secret
             ' data, verify and password boxes have an empty Tag and are skipped.
-            If TB.tag <> "" Then
+            If cntrl.tag <> "" Then
                 Dim ColIndex As Integer
-                ColIndex = UsersView1.Columns(TB.tag).Index
-                Select Case TB.GetType.Name
+                ColIndex = UsersView1.Columns(cntrl.tag).Index
+                Select Case cntrl.GetType.Name
                     Case "TextBox", "DateTimePicker"
-                        TB.text = UsersView1.CurrentRow.Cells(ColIndex).Value & ""
+                        cntrl.text = UsersView1.CurrentRow.Cells(ColIndex).Value & ""
                     Case "CheckBox"
                         If IsNumeric(UsersView1.CurrentRow.Cells(ColIndex).Value) Then
-                            TB.Checked = UsersView1.CurrentRow.Cells(ColIndex).Value
+                            cntrl.Checked = UsersView1.CurrentRow.Cells(ColIndex).Value
                         End If
 
                 End Select

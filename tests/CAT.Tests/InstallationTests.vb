@@ -80,7 +80,7 @@ Public Class InstallationTests
                    list.SelectedIndex = -1
                    Ui.Click(page, "TestDSN_PB")
                    Assert.Contains("Please select a DSN.", Ui.LastMessage())
-                   Ui.Find(Of ComboBox)(page, "DBType_PB").SelectedIndex = 2
+                   Ui.Find(Of ComboBox)(page, "DBType_PD").SelectedIndex = 2
                    Ui.Click(page, "ConfirmDSN_PB")
                    Assert.Contains("Please select a DSN.", Ui.LastMessage())
                End Sub)

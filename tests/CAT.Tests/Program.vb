@@ -88,7 +88,7 @@ Public Module Program
                    Dim dsn As Control = Panel()
                    Dim list As ComboBox = Ui.Find(Of ComboBox)(dsn, "DSNList_Lst")
                    list.SelectedIndex = list.Items.IndexOf(TestDSN)
-                   Ui.Find(Of ComboBox)(dsn, "DBType_PB").SelectedIndex = 2
+                   Ui.Find(Of ComboBox)(dsn, "DBType_PD").SelectedIndex = 2
                    Ui.Click(dsn, "TestDSN_PB")
                    Ui.Click(dsn, "ConfirmDSN_PB")
                    Dim init As Control = Panel()
