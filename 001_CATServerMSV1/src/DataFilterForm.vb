@@ -32,7 +32,7 @@ Public Class DataFilterForm
         Dim conn As OdbcConnection
         Dim cmd As OdbcCommand
         Dim dr As OdbcDataReader
-        Dim connstr, Fld0, Fld1 As String
+        Dim connstr, FldName, FldType As String
         Dim q As Integer
         Dim fldCount As Integer
         ' Taken before any controls are added, so the resize at the end keeps the designer width
@@ -66,18 +66,18 @@ Public Class DataFilterForm
 
             fldCount = 0
             For a = 0 To dr.FieldCount - 1
-                Fld0 = dr.GetName(a)
-                Fld1 = dr.GetFieldType(a).ToString
+                FldName = dr.GetName(a)
+                FldType = dr.GetFieldType(a).ToString
                 ' This is a case-insensitive substring test, so a column also matches when its
                 ' name is part of a longer name in CurrSelectionFields.
-                If InStr(UCase(CurrSelectionFields), UCase(Fld0)) > 0 Then
-                    Fields(fldCount, 0) = Fld0
-                    Fields(fldCount, 1) = Fld1
+                If InStr(UCase(CurrSelectionFields), UCase(FldName)) > 0 Then
+                    Fields(fldCount, 0) = FldName
+                    Fields(fldCount, 1) = FldType
                     Fields(fldCount, 2) = "" & a
-                    If InStr(UCase(CurrSelectionCombos), UCase(Fld0)) > 0 Then Fields(fldCount, 1) = "Combo"
+                    If InStr(UCase(CurrSelectionCombos), UCase(FldName)) > 0 Then Fields(fldCount, 1) = "Combo"
                     ' This comes after the Combo test, so a column named in both lists becomes a
                     ' List.
-                    If InStr(UCase(CurrSelectionLists), UCase(Fld0)) > 0 Then Fields(fldCount, 1) = "List"
+                    If InStr(UCase(CurrSelectionLists), UCase(FldName)) > 0 Then Fields(fldCount, 1) = "List"
                     fldCount += 1
                 End If
             Next
@@ -97,34 +97,34 @@ Public Class DataFilterForm
         Try
 
             For a = 0 To fldCount - 1
-                Fld0 = Fields(a, 0)
-                Fld1 = Fields(a, 1)
+                FldName = Fields(a, 0)
+                FldType = Fields(a, 1)
                 lcRow += 1
                 ' Each row is 25 pixels below the instructions group. For example, row 1 is 1*25 +
                 ' 44 + 12 = 81.
                 lcRowY = (lcRow * lcRowHeight) + GroupBox1.Size.Height + GroupBox1.Top
                 ' The label Tag is the row index into Fields, not the reader ordinal. ParseSQL
                 ' reads it back with Val to find the field's type.
-                Call AddNewLabel(Fld0, "" & a)
+                Call AddNewLabel(FldName, "" & a)
 
                 ' Any type not listed here gets a label but no entry control.
-                Select Case Fld1
+                Select Case FldType
                     Case "System.Int32", "System.Int24"
-                        AddNumericTextBox(Fld0)
+                        AddNumericTextBox(FldName)
                     Case "System.String"
-                        AddNewTextBox(Fld0)
+                        AddNewTextBox(FldName)
                     Case "System.DateTime"
-                        AddNewDatePicker(Fld0)
+                        AddNewDatePicker(FldName)
                     Case "System.Boolean", "System.Int16"
-                        AddNewCheckBox(Fld0)
+                        AddNewCheckBox(FldName)
                     Case "Combo"
-                        AddNewCombo(Fld0)
+                        AddNewCombo(FldName)
                     Case "List"
                         ' The list is 63 pixels tall, so two extra rows are reserved. lcRowY was
                         ' already set, so the list starts on the current row and the next field
                         ' moves down.
                         lcRow += 2
-                        AddNewList(Fld0)
+                        AddNewList(FldName)
                 End Select
             Next
             lcRow += 1
@@ -430,9 +430,9 @@ Public Class DataFilterForm
 
                             'Switch the time if it is not in order
                             If lcToValue <> "" And Val(lcToValue) < Val(lcFromValue) Then
-                                Dim lcABC As String = lcFromValue
+                                Dim lcSwap As String = lcFromValue
                                 lcFromValue = lcToValue
-                                lcToValue = lcABC
+                                lcToValue = lcSwap
                             End If
 
                             ' Every field opens "(" here. The matching ")" is added once IsAdded
@@ -481,18 +481,18 @@ Public Class DataFilterForm
                             'Switch the time if it is not in order
                             If lcToDate.Checked And lcFromDate.Checked Then
                                 If lcToDate.Value < lcFromDate.Value Then
-                                    Dim lcABC As DateTimePicker
-                                    lcABC = lcFromDate
+                                    Dim lcSwap As DateTimePicker
+                                    lcSwap = lcFromDate
                                     lcFromDate = lcToDate
-                                    lcToDate = lcABC
+                                    lcToDate = lcSwap
                                 End If
                             End If
                             ' A lone To date is used as the From date, as a lone To number is.
                             If lcToDate.Checked And Not lcFromDate.Checked Then 'Switch the time
-                                Dim lcABC As DateTimePicker
-                                lcABC = lcFromDate
+                                Dim lcSwap As DateTimePicker
+                                lcSwap = lcFromDate
                                 lcFromDate = lcToDate
-                                lcToDate = lcABC
+                                lcToDate = lcSwap
                                 lcFromDate.Checked = True
                                 lcToDate.Checked = False
                             End If

@@ -84,7 +84,7 @@ Public Class DataSelectionForm
         Dim WhereStr As String
         Dim ValType As Object
         Dim Literal1, Literal2 As String
-        Dim Pos1, Pos2 As Integer
+        Dim OrderByPos, WherePos As Integer
         ' InStr looks in an upper-cased copy, so it finds the ORDER BY and WHERE keywords whatever
         ' their case, while the report SQL and its literals keep theirs.
         BaseSQL = CurrReportSQL
@@ -95,19 +95,19 @@ Public Class DataSelectionForm
         ' terminator.
         BaseSQL = Replace(BaseSQL, ";", "")
         CurrReportFomatedSelection = ""
-        Pos1 = InStr(UCase(BaseSQL), "ORDER BY")
-        Pos2 = InStr(UCase(BaseSQL), "WHERE")
+        OrderByPos = InStr(UCase(BaseSQL), "ORDER BY")
+        WherePos = InStr(UCase(BaseSQL), "WHERE")
         ' ORDER BY is split off before WHERE so that the WHERE text taken below ends at the end of
         ' the conditions rather than running on into the sort clause.
-        If Pos1 > 0 Then
-            OrderByStr = Mid(BaseSQL, Pos1)
-            BaseSQL = Trim(Mid(BaseSQL, 1, Pos1 - 1))
+        If OrderByPos > 0 Then
+            OrderByStr = Mid(BaseSQL, OrderByPos)
+            BaseSQL = Trim(Mid(BaseSQL, 1, OrderByPos - 1))
         End If
-        If Pos2 > 0 Then
-            ' Pos2 + 5 skips the five letters of WHERE, so "SELECT A FROM T WHERE X=1" gives
+        If WherePos > 0 Then
+            ' WherePos + 5 skips the five letters of WHERE, so "SELECT A FROM T WHERE X=1" gives
             ' WhereStr "(X=1)" and BaseSQL "SELECT A FROM T".
-            WhereStr = "(" & Trim(Mid(BaseSQL, Pos2 + 5)) & ")"
-            BaseSQL = Trim(Mid(BaseSQL, 1, Pos2 - 1))
+            WhereStr = "(" & Trim(Mid(BaseSQL, WherePos + 5)) & ")"
+            BaseSQL = Trim(Mid(BaseSQL, 1, WherePos - 1))
         End If
 
         RowText = ""

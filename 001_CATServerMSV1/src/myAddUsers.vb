@@ -33,8 +33,7 @@ Public Class myAddUsers
     Private Sub UsersView1_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles UsersView1.CellClick
 
         Debug.Print("CellClick: " & e.ColumnIndex & " " & e.RowIndex)
-        Dim t As Integer
-        Dim M As String
+        Dim ColIndex As Integer
 
         ' Clicks on a column header leave the details as they are.
         If e.ColumnIndex >= 0 And e.RowIndex < 0 Then
@@ -47,21 +46,20 @@ Public Class myAddUsers
             ' must name a column of the grid's query, because looking up an unknown column name
             ' throws.
             If obj.tag <> "" Then 'Pointing to Querry Defined columns
-                t = UsersView1.Columns.Item(obj.tag).Index
-                M = obj.GetType.Name
-                Select Case M
+                ColIndex = UsersView1.Columns.Item(obj.tag).Index
+                Select Case obj.GetType.Name
                     Case "TextBox"
                         ' Appending "" lets an empty cell show as an empty box.
-                        obj.text = UsersView1.CurrentRow.Cells(t).Value & ""
+                        obj.text = UsersView1.CurrentRow.Cells(ColIndex).Value & ""
                     Case "DateTimePicker"
                         ' The date itself is given, since Mono's picker reads Text only in its own format.
-                        If IsDate(UsersView1.CurrentRow.Cells(t).Value) Then obj.Value = UsersView1.CurrentRow.Cells(t).Value
+                        If IsDate(UsersView1.CurrentRow.Cells(ColIndex).Value) Then obj.Value = UsersView1.CurrentRow.Cells(ColIndex).Value
                     Case "ComboBox"
-                        obj.text = UsersView1.CurrentRow.Cells(t).Value & ""
+                        obj.text = UsersView1.CurrentRow.Cells(ColIndex).Value & ""
                     Case "CheckBox"
                         ' A non-numeric cell, such as a null flag, clears the checkbox.
-                        If IsNumeric(UsersView1.CurrentRow.Cells(t).Value) Then
-                            obj.Checked = UsersView1.CurrentRow.Cells(t).Value
+                        If IsNumeric(UsersView1.CurrentRow.Cells(ColIndex).Value) Then
+                            obj.Checked = UsersView1.CurrentRow.Cells(ColIndex).Value
                         Else
                             obj.Checked = False
                         End If
@@ -81,7 +79,7 @@ Public Class myAddUsers
         End If
     End Sub
     Public Sub LocateUser()
-        Dim x As New DataFilterForm
+        Dim DataForm As New DataFilterForm
 
         'Define Data Selection:
         CurrSelectionTable = "Users"
@@ -90,7 +88,7 @@ Public Class myAddUsers
         CurrSelectionLists = "OrgUnit,"
 
         'Load Filter Form
-        x.ShowDialog()
+        DataForm.ShowDialog()
         CurrSelectionTable = "Users"
         RefreshDataGridView(Me.UsersView1, DefDSN, CurrReportSQL)
     End Sub

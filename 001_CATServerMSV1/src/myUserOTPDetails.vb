@@ -105,19 +105,19 @@ Public Class myUserOTPDetails
     End Sub
 
     Private Sub Verify_PB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Verify_PB.Click
-        Dim CAO_Name As String = LoginName_Txt.Text
+        Dim LoginName As String = LoginName_Txt.Text
         Dim OTP As String = VerifyOTP_Txt.Text
         Dim retVal As Integer
         Try
             Dim CurrUser As Object
-            retVal = SCV.GetUser(CAO_Name, CurrUser)
+            retVal = SCV.GetUser(LoginName, CurrUser)
 
             System.Windows.Forms.Application.DoEvents()
             ' Without a fixed password, DefaultPW is sent and the password box stays hidden.
             If Not UsingFixedPW Then
-                retVal = SCV.CheckLogon(CAO_Name, DefaultPW, OTP, "Admin Testing OTP", "LocalHost")
+                retVal = SCV.CheckLogon(LoginName, DefaultPW, OTP, "Admin Testing OTP", "LocalHost")
             Else
-                retVal = SCV.CheckLogon(CAO_Name, UserPW_Txt.Text, OTP, "Admin Testing OTP", "LocalHost")
+                retVal = SCV.CheckLogon(LoginName, UserPW_Txt.Text, OTP, "Admin Testing OTP", "LocalHost")
             End If
 
             ' Any nonzero result is a failure code.
@@ -134,18 +134,18 @@ Public Class myUserOTPDetails
     End Sub
 
     Public Sub RefreshIcons()
-        Dim ix As New DataGridViewImageColumn()
+        Dim column As New DataGridViewImageColumn()
         Dim DefIcon As DataGridViewImageCell
         DefIcon = New DataGridViewImageCell(True)
 
-        ix.Name = "Icon"
-        ix.Width = 30
-        ix.ImageLayout = DataGridViewImageCellLayout.Normal
-        ix.ValuesAreIcons = True
-        ix.CellTemplate = DefIcon
+        column.Name = "Icon"
+        column.Width = 30
+        column.ImageLayout = DataGridViewImageCellLayout.Normal
+        column.ValuesAreIcons = True
+        column.CellTemplate = DefIcon
 
         ' Inserted at index 0, so every other column's index shifts by one.
-        UsersView1.Columns.Insert(0, ix)
+        UsersView1.Columns.Insert(0, column)
 
         For Each row As DataGridViewRow In UsersView1.Rows
             row.Cells("Icon").Value = Nothing
