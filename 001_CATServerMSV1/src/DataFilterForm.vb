@@ -12,7 +12,6 @@ Public Class DataFilterForm
     Dim Col1X, Col2X As Integer
     Dim BaseSelection As String
     Dim ReportSQL As String ' The report SQL as the dialog found it
-    Dim LCurrSelectionTable As String
     ''' <summary>
     ''' One row per filterable column, rows 0 to 20, so at most 21 fields. Column 0 holds the name,
     ''' column 1 the reader's type name or "Combo"/"List", and column 2 the reader ordinal.
@@ -284,8 +283,7 @@ Public Class DataFilterForm
         conn = New OdbcConnection(connstr)
 
         Try
-            ' GROUP BY returns each distinct value once. The query uses CurrSelectionTable, not
-            ' LCurrSelectionTable.
+            ' GROUP BY returns each distinct value once.
             cmd = New OdbcCommand("SELECT " & fldName & " FROM " & CurrSelectionTable & " GROUP BY " & fldName)
             cmd.Connection = conn
             conn.Open()
@@ -372,7 +370,6 @@ Public Class DataFilterForm
         Dim cSelect As String = ReportSQL
         Dim cSort As String = ""
         Dim cWhere As String = ""
-        Dim NewWhere As String = ""
         Dim lcWhere As String ' Holds the existing Where clause
         Dim TmpField, TmpValue As String
         Dim FieldNo As Integer
@@ -598,7 +595,6 @@ Public Class DataFilterForm
                 End Select
                 If IsAdded = True Then
                     cWhere = cWhere & ")"
-                    NewWhere = NewWhere & cWhere
                 End If
             End If
         Next

@@ -111,7 +111,6 @@ Module Globals
         Dim DSNName As ComboBox = New ComboBox()
         Dim Desc1 As String
         Dim DSN1 As String
-        Dim DSNRow As DataRow
         BufferLength = SQL_BUFFER_SIZE
         DescLenBuf = SQL_BUFFER_SIZE
         Retval = True
@@ -161,7 +160,6 @@ Module Globals
             ' A source is listed only when both its name and its description are non-blank.
             If DSN1.Trim.Length > 0 And Desc1.Trim.Length > 0 Then
                 DSNName.Items.Add(DSN1)
-                DSNRow = Nothing
             End If
         Loop
         GetDsnList = DsnName
@@ -391,7 +389,6 @@ Module Globals
         Dim i As Integer
         Dim FldVal As String
         Dim FldType As String
-        Dim VarsTbl As New DataTable("Variables")
 
         Line = ""
         adoConnection = New Odbc.OdbcConnection(DBConnection)
@@ -512,7 +509,6 @@ Module Globals
     End Sub
     Public Function ProcessIsActive(ByVal PName As String) As Boolean
         ProcessIsActive = False
-        Dim prcs As System.Diagnostics.Process
         Dim prcslist As System.Diagnostics.Process()
         Try
             ' GetProcessesByName matches the process name without the ".exe" extension. Any
@@ -526,7 +522,6 @@ Module Globals
             End If
         Finally
             prcslist = Nothing
-            prcs = Nothing
         End Try
 
 

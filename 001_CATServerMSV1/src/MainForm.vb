@@ -317,7 +317,6 @@ Public Class MainForm
         Dim Init As Boolean
         Dim FirstTime As Boolean = False
         Dim dsn As String
-        Dim CurrParamName As String = ""
 
         ' These globals are reset before the settings are read, so only values loaded below take
         ' effect.

@@ -193,7 +193,7 @@ Public Class Properties
                 pos = text.IndexOf("""", pos) + 1
                 endpos = text.IndexOf("""", pos)
                 Value = Value.Replace("\", "\\")
-                text = text.Substring(0, pos) & Convert.ToString(Value) & text.Substring(endpos)
+                text = text.Substring(0, pos) & Value & text.Substring(endpos)
                 Dim sw As StreamWriter = VerifyConf.CreateText
                 sw.Write(text)
                 sw.Close()

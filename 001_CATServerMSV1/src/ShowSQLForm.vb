@@ -37,7 +37,6 @@ Public Class ShowSQLForm
         Dim dbcConnection As New OdbcConnection(dbcString)
         Dim dbCommand As New OdbcCommand(CurrReportSQL)
         Dim DbReader As OdbcDataReader
-        Dim ErrString As String = ""
         Try
 
             dbCommand.Connection = dbcConnection
@@ -55,8 +54,7 @@ Public Class ShowSQLForm
 
         Catch ex As Exception
             dbcConnection.Close()
-            ErrString = ex.ToString
-            MsgBox(ErrString, MsgBoxStyle.Exclamation, "Data Selection Error")
+            MsgBox(ex.ToString, MsgBoxStyle.Exclamation, "Data Selection Error")
         End Try
 
     End Sub

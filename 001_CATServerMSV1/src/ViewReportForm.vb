@@ -105,9 +105,7 @@ Public Class ViewReportForm
 
         Catch ex As Exception
             dbcConnection.Close()
-            Dim ErrString As String = ""
-            ErrString = ex.ToString
-            MsgBox(ErrString, MsgBoxStyle.Exclamation, "Report Error")
+            MsgBox(ex.ToString, MsgBoxStyle.Exclamation, "Report Error")
         Finally
             ' Beeps after both success and failure.
             Beep()

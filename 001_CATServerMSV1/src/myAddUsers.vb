@@ -139,7 +139,6 @@ Public Class myAddUsers
 
 
         Dim RetVal As Integer
-        Dim myCreatedID As Object
 
         Try
             ' Lets pending window messages run before the blocking COM call.
@@ -259,7 +258,6 @@ Public Class myAddUsers
         Dim connection As OdbcConnection
         Dim command As OdbcCommand
         Dim strSQL As String
-        Dim RetVal
 
         connectionString = "DSN=" & DefDSN
         strSQL = ""
@@ -326,7 +324,6 @@ Public Class myAddUsers
         Dim connection As OdbcConnection
         Dim command As OdbcCommand
         Dim strSQL As String
-        Dim RetVal
 
         connectionString = "DSN=" & DefDSN
         strSQL = ""
@@ -405,7 +402,6 @@ Public Class myAddUsers
         Dim connection As OdbcConnection
         Dim command As OdbcCommand
         Dim strSQL As String
-        Dim RetVal
         Dim newRandom As String = ""
         Dim Done As Boolean = False
 
@@ -586,7 +582,6 @@ Public Class myAddUsers
         Dim connectionString As String
         Dim connection As OdbcConnection
         Dim command As OdbcCommand
-        Dim sessionID As Long
 
         connectionString = "DSN=" & DefDSN
         Dim strSQL As String = ""

@@ -5,7 +5,7 @@ Public Class myInitCAT
         "and press Initiate to prepare the CAT Database" & vbCrLf & _
         "of the selected DSN."
         UsingRadius_Ck.Checked = MySettings.UsingRadius
-        UsingFixedPW_Ck.Checked = CBool(MySettings.UsingFixedPW)
+        UsingFixedPW_Ck.Checked = MySettings.UsingFixedPW
     End Sub
 
     Private Sub Init_PB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Init_PB.Click

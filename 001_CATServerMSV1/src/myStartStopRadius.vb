@@ -110,16 +110,13 @@ Public Class myStartStopRadius
     End Sub
     Private Function RadiusProcess() As System.Diagnostics.Process
         Dim p() As System.Diagnostics.Process
-        Dim rp As System.Diagnostics.Process
         Try
             p = System.Diagnostics.Process.GetProcessesByName("radiusd")
             ' Returns Nothing when none is running, otherwise the first match.
             If p.Length = 0 Then Return Nothing
-            rp = p(0)
-            Return rp
+            Return p(0)
         Finally
             p = Nothing
-            rp = Nothing
         End Try
     End Function
 
