@@ -164,7 +164,7 @@ Module Globals
         Loop
         GetDsnList = DsnName
         SQLFreeHandle(SQL_HANDLE_ENV, env)
-        env = 0
+        env = SQL_NULL_HANDLE
         DsnName = Nothing
     End Function
     Private Function ProcessODBCError(ByVal Env As IntPtr, _
@@ -181,14 +181,14 @@ Module Globals
         ' the read fails, the caller goes on without an exception. A success with information only
         ' prints its message to the debug output.
         If RC <> SQL_SUCCESS And RC <> SQL_SUCCESS_WITH_INFO Then
-            RC = SQLGetDiagRec(1, Env, 1, ODBCMsg, NativeError, _
+            RC = SQLGetDiagRec(SQL_HANDLE_ENV, Env, 1, ODBCMsg, NativeError, _
                                strMessageText, strMessageText.Length, i)
             If RC = SQL_SUCCESS Then
                 Env = SQL_NULL_HANDLE
                 Throw New Exception(strMessageText)
             End If
         ElseIf RC = SQL_SUCCESS_WITH_INFO Then
-            RC = SQLGetDiagRec(1, Env, 1, ODBCMsg, NativeError, _
+            RC = SQLGetDiagRec(SQL_HANDLE_ENV, Env, 1, ODBCMsg, NativeError, _
                                strMessageText, strMessageText.Length, i)
             If RC = SQL_SUCCESS Then
                 Debug.Print(strMessageText)
