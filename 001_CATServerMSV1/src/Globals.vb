@@ -107,13 +107,13 @@ Module Globals
         Dim DSNLength As Short
         Dim DESC As String
         Dim DESCLength As Short, BufferLength As Short, DescLenBuf As Short
-        Dim Retval As Boolean = False
+        Dim FirstFetch As Boolean = False
         Dim DSNName As ComboBox = New ComboBox()
         Dim Desc1 As String
         Dim DSN1 As String
         BufferLength = SQL_BUFFER_SIZE
         DescLenBuf = SQL_BUFFER_SIZE
-        Retval = True
+        FirstFetch = True
         rc = SQLAllocEnv(env)
         Try
             ProcessODBCError(env, rc)
@@ -140,13 +140,13 @@ Module Globals
             ' are written in place, and the lengths passed must match their size.
             DSN = Space(BufferLength)
             DESC = Space(DescLenBuf)
-            ' Retval marks the first call. Only that call uses the chosen starting direction
+            ' FirstFetch marks the first call. Only that call uses the chosen starting direction
             ' (first user, first system or first of all). Every later call uses SQL_FETCH_NEXT.
-            If Retval = False Then
+            If FirstFetch = False Then
                 rc = SQLDataSources(env, SQL_FETCH_NEXT, DSN, BufferLength, DSNLength, DESC, DescLenBuf, DESCLength)
             Else
                 rc = SQLDataSources(env, direction, DSN, BufferLength, DSNLength, DESC, DescLenBuf, DESCLength)
-                Retval = False
+                FirstFetch = False
             End If
             Try
                 ProcessODBCError(env, rc)
